@@ -1,0 +1,84 @@
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Windows.Forms;
+
+namespace GALRITIX.Nexedge
+{
+    public partial class NexedgeChanCtrl : UserControl
+    {
+        MethodInvoker dg;
+
+        public event MethodInvoker OnChange
+        {
+            add
+            {
+                dg += value;
+            }
+
+            remove
+            {
+                dg -= value;
+            }
+        }
+
+        public NexedgeChanCtrl()
+        {
+            InitializeComponent();
+            dataGridView1.AllowUserToDeleteRows = false;
+            dataGridView1.AllowUserToAddRows = false;
+            dataGridView1.AllowUserToResizeRows = false;
+            dataGridView1.RowHeadersWidth = 70;
+            dataGridView1.EditMode = DataGridViewEditMode.EditOnEnter;
+            dataGridView1.CellValueChanged += new DataGridViewCellEventHandler(dataGridView1_CellValueChanged);
+            // An empty list still builds all sixteen placeholder rows, so the grid never starts
+            // blank.
+            this.SetChannels(new TurboVUi.GenericChannel[0]);
+        }
+
+        void dataGridView1_CellValueChanged(object sender, DataGridViewCellEventArgs e)
+        {
+            var row = dataGridView1.Rows[e.RowIndex] as ChannelRow;
+            var c = row.Cells[e.ColumnIndex];
+            // The row updates its own state before listeners are told, so handlers read the new
+            // values.
+            row.OnCellChange(c);
+
+            if (dg != null)
+                dg();
+        }
+
+        public void SetChannels(IEnumerable<TurboVUi.GenericChannel> channels)
+        {
+            this.dataGridView1.Rows.Clear();
+
+            // Only numbers 1 to 16 get rows, and any other channel is dropped. SingleOrDefault
+            // throws if two channels share a number.
+            for (int i = 1; i <= 16; ++i )
+            {
+                var chan = channels.Where(c => c.Number == i).SingleOrDefault();
+                if (chan != null)
+                {
+                    this.dataGridView1.Rows.Add(new ChannelRow(chan));
+                }
+                else
+                {
+                    this.dataGridView1.Rows.Add(new ChannelRow(i));
+                }
+            }
+        }
+
+        public TurboVUi.GenericChannel[] GetChannels()
+        {
+            // Rows with an empty name are left out, and the result is sorted by channel number.
+            return this.dataGridView1
+                        .Rows
+                        .Cast<ChannelRow>()
+                        .Where(r => !String.IsNullOrEmpty(r.Name))
+                        .Select(r => r.GetChannel())
+                        .OrderBy(c => c.Number)
+                        .ToArray();
+
+        }
+    }
+}

@@ -1,0 +1,393 @@
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+using System.Runtime.CompilerServices;
+using System.Windows.Forms;
+using GALRITIX.Attachments;
+using GALRITIX.Nexedge;
+using GALRITIX.Properties;
+using IPAddressControlLib;
+using TurboVUi;
+
+namespace GALRITIX
+{
+  public partial class SettingsForm : Form
+  {
+    private string targetIp = "";
+    private string targetMac = "";
+    /// <summary>
+    /// A value of -1 means the version has not been read yet. HasAdminWebLogging treats that as a
+    /// version too old for the feature.
+    /// </summary>
+    private int majVers = -1;
+    private int minVers = -1;
+    private int buildVers = -1;
+    /// <summary>
+    /// This field is static, so the count is shared by every SettingsForm instance and is not reset
+    /// when a new form is built.
+    /// </summary>
+    public static int badPasswordCount;
+    /// <summary>
+    /// Maps each control to its help text. Entries are only added through AddControlDesc, so every
+    /// key also has the MouseMove handler attached.
+    /// </summary>
+    private Dictionary<Control, string> descriptionHash = new Dictionary<Control, string>();
+    private RadioConnectionType radioType;
+    private string exportedLicenseKey;
+    private string importedLicenseKey;
+    private GALRITIXGetSettingsResponse lastDisplayedSettings;
+    private bool EnhancedUIAvailable;
+    private bool EnhancedUILicensed;
+    private Control lastControlDescription;
+    private bool _rebootRequired;
+    private IContainer components;
+    private Label label1;
+    private Panel panel1;
+    private StatusStrip statusStrip1;
+    private ToolStripStatusLabel toolStripStatusLabel2;
+    private SplitContainer splitContainer1;
+    private ToolStripMenuItem settingsToolStripMenuItem;
+    private ToolStripMenuItem refreshToolStripMenuItem;
+    private ToolStripMenuItem writeToGatewayToolStripMenuItem;
+    private ToolStripMenuItem fileToolStripMenuItem;
+    private ToolStripMenuItem closeToolStripMenuItem;
+    private ErrorProviderEx errorProvider1;
+    private ErrorProviderEx warningProvider;
+    private ToolStripMenuItem fileToolStripMenuItem1;
+    private ToolStripMenuItem saveToolStripMenuItem;
+    private ToolStripMenuItem loadToolStripMenuItem;
+    private ToolStripMenuItem closeToolStripMenuItem1;
+    private ToolStripMenuItem gatewayToolStripMenuItem;
+    private ToolStripMenuItem readToolStripMenuItem;
+    private ToolStripMenuItem writeToolStripMenuItem;
+    private MenuStrip menuStrip1;
+    private ToolStripMenuItem fileToolStripMenuItem2;
+    private ToolStripMenuItem loadToolStripMenuItem1;
+    private ToolStripMenuItem saveToolStripMenuItem1;
+    private ToolStripMenuItem closeToolStripMenuItem2;
+    private ToolStripMenuItem gatewayToolStripMenuItem1;
+    private ToolStripMenuItem readSettingsToolStripMenuItem;
+    private ToolStripMenuItem fileToolStripMenuItem3;
+    private ToolStripMenuItem closeToolStripMenuItem3;
+    private ToolStripMenuItem gatewayToolStripMenuItem2;
+    private ToolStripMenuItem readSettingsToolStripMenuItem1;
+    private ToolStripMenuItem writeSettingsToolStripMenuItem1;
+    private ToolStripStatusLabel toolStripStatusLabel1;
+    private Label label16;
+    private Timer validateTimer;
+    private TabControl tabControl;
+    private TabPage generalTab;
+    private RadioButton radioButton2;
+    private RadioButton radioButton1;
+    private DateTimePicker datePicker;
+    private Label versLabel;
+    private DateTimePicker timePicker;
+    private Label label17;
+    private TextBox ntpTextBox;
+    private TextBox textBox1;
+    private Label label2;
+    private TabPage licenseKeyTab;
+    private Label clientLicenses;
+    private Label clientLicensesMsg;
+    private Label importLicenseLbl;
+    private Button exportLicense;
+    private Button importLicense;
+    private TabPage networkTab;
+    private NumericUpDown serverPort;
+    private IPAddressControl dnsServerTxt;
+    private IPAddressControl gatewayTxt;
+    private IPAddressControl subnetTxt;
+    private IPAddressControl ipaddressTxt;
+    private Label label3;
+    private Label label18;
+    private Label label4;
+    private Label label5;
+    private CheckBox dhcpCheckBox;
+    private TabPage accountsTab;
+    private TextBox dispatchPasswordTxt;
+    private Label label10;
+    private AccountsCtrl accountsCtrl;
+    private TabPage radioAliasesTab;
+    private TabPage mototrboRadioTab;
+    private Label label20;
+    private NumericUpDown ARSRefreshRate;
+    private Label label19;
+    private Label label8;
+    private Label label9;
+    private Label label7;
+    private NumericUpDown numericUpDown1;
+    private NumericUpDown numericUpDown3;
+    private Label label6;
+    private NumericUpDown numericUpDown4;
+    private NumericUpDown numericUpDown2;
+    private TabPage mototrboZoneChanTab;
+    private TabPage gpsTab;
+    private LinkLabel linkLabel1;
+    private Panel GPSEnablePanel;
+    private Label label14;
+    private Label label22;
+    private NumericUpDown minPollRate;
+    private Label pollRateLabel;
+    private CheckBox GPSEnabled;
+    private TabPage nexedgeRadioTab;
+    private GroupBox groupNxdnExtras;
+    private TableLayoutPanel tableLayoutPanel3;
+    private CheckBox checkUseCallAckTrunked;
+    private CheckBox checkUseCallAckConventional;
+    private GroupBox groupBox3;
+    private TableLayoutPanel tableLayoutPanel2;
+    private NumericUpDown analogOnlineStatus;
+    private Label label26;
+    private Label label27;
+    private Label label28;
+    private Label lbl;
+    private Label label30;
+    private NumericUpDown analogOfflineStatus;
+    private NumericUpDown digitalOnlineStatus;
+    private NumericUpDown digitalOfflineStatus;
+    private NumericUpDown digitalHornAlertStatus;
+    private GroupBox groupBox2;
+    private TableLayoutPanel tableLayoutPanel1;
+    private NumericUpDown ownAnalogFleet;
+    private Label label15;
+    private Label label21;
+    private Label label23;
+    private Label label24;
+    private Label label25;
+    private NumericUpDown ownAnalogId;
+    private NumericUpDown ownDigitalId;
+    private NumericUpDown fleetsyncResetTimer;
+    private NumericUpDown nxdnResetTimer;
+    private TabPage nexedgeZoneChan;
+    private NexedgeZoneCtrl nexedgeZoneChanCtrl1;
+    private TabPage analog4WireTab;
+    private ComboBox rxActiveState;
+    private ComboBox txActiveState;
+    private Label label12;
+    private Label label11;
+    private TabPage RTPTab;
+    private GroupBox rtpGroup;
+    private Label label31;
+    private Label label29;
+    private NumericUpDown rtpPort;
+    private IPAddressControl rtpAddress;
+    private CheckBox rtpEnabled;
+    private Label label32;
+    private AliasesCtrl radioAliasesCtrl;
+    private TableLayoutPanel tableLayoutPanel4;
+    private Panel panel2;
+    private Label label33;
+    private Label radioTypeLbl;
+    private GroupBox groupBox4;
+    private GroupBox groupBox1;
+    private TabPage kenwoodGPSTab;
+    private NexedgeGPS nexedgeGPS;
+    private TabPage multiSpeakTab;
+    private MultiSpeakCtrl multiSpeakCtrl;
+    private ToolStripMenuItem importToolStripMenuItem;
+    private ToolStripMenuItem exportToolStripMenuItem;
+    private ToolStripSeparator toolStripSeparator1;
+    private CheckBox transmitInterupt;
+    private Label label34;
+    private Label serialNumberLbl;
+    private TabPage patchPage;
+    private PatchCtrl patchCtrl1;
+    private TabPage talkMobileApp;
+    private GroupBox mobileMappingGroup;
+    private RadioButton mobileLowAccuracy;
+    private RadioButton mobileHighAccuracy;
+    private Label label36;
+    private Label label35;
+    private Label label37;
+    private NumericUpDown receivePttIdWaitTimeoutMs;
+    private TabPage osUpdatesTab;
+    private TableLayoutPanel tableLayoutPanel5;
+    private Label label38;
+    private Label label40;
+    private Label label41;
+    private Label wuLastSearch;
+    private Label label43;
+    private Label wuStatus;
+    private Button wuDownloadInstall;
+    private Label wuLastInstall;
+    private Label wuAvailUpdates;
+    private Button restartGateway;
+    private GroupBox groupBox6;
+    private TableLayoutPanel tableLayoutPanel7;
+    private NumericUpDown voxLevel;
+    private CheckBox enableVOX;
+    private Label label39;
+    private GroupBox groupBox5;
+    private TableLayoutPanel tableLayoutPanel6;
+    private Label label42;
+    private NumericUpDown voxHangtime;
+    private Label label44;
+    private Label label45;
+    private Label label46;
+    private Label windowsProductName;
+    private Label windowsVersionNumber;
+    private Label windowsLicenseStatus;
+    private Button refreshLicenseStatus;
+    private ComboBox rtpFormat;
+    private ToolStripSeparator toolStripSeparator2;
+    private ToolStripSeparator toolStripSeparator3;
+    private ToolStripMenuItem restartGatewayToolStripMenuItem;
+    private ToolStripMenuItem openLogFolderToolStripMenuItem;
+    private ToolStripMenuItem openLogAudioAndArchiveFoldersToolStripMenuItem;
+    private Button upgradeFirmware;
+    private Label label47;
+    private Label operatingSystemLbl;
+    private CheckBox enablePttTimeoutTimer;
+    private Label pttTimeoutLabel;
+    private Label corTimeoutLabel;
+    private CheckBox enableCorTimeoutTimer;
+    private NumericUpDown corTimeoutSeconds;
+    private NumericUpDown pttTimeoutSeconds;
+    private Label transmitTimeoutLabel2;
+    private NumericUpDown transmitTimeout;
+    private Label transmitTimeoutLabel;
+    private Label pttTimeoutNotification;
+    private Label transmitTimeoutNotification;
+    private GroupBox mobileEnhancedUIGroup;
+    private GroupBox mobilePictureAttachmentsGroup;
+    private Label label49;
+    private CheckBox mobilePictureAttachmentsCheckbox;
+    private GroupBox mobileChannelScanGroup;
+    private Label label48;
+    private CheckBox mobileChannelScanToggle;
+    private CheckBox mobileEnhancedUIGroupChannelSteeringOnly;
+    private CheckBox mobileShowPttButton;
+    private GroupBox groupBox8;
+    private RadioButton mobileViewChannelBased;
+    private RadioButton mobileViewSubscriberBased;
+    private ZoneChannelAliasesControl zoneChannelAliasesControl1;
+    private Label label13;
+    private Label staticRadioLabel4;
+    private IPAddressControl staticRadioIp4;
+    private Label staticRadioLabel3;
+    private IPAddressControl staticRadioIp3;
+    private Label staticRadioLabel2;
+    private IPAddressControl staticRadioIp2;
+    private Label staticRadioLabel1;
+    private IPAddressControl staticRadioIp1;
+    private GroupBox grpLegacyDevices;
+    private Label label50;
+    private Label label51;
+    private ComboBox rtpCboFrameSize;
+
+    private bool HasAdminWebLogging
+    {
+      [MethodImpl(MethodImplOptions.NoInlining)] get
+      {
+        // Compares the gateway version piece by piece, so only 8.3.15 and later pass. For example,
+        // 8.3.14 gives false, while 8.3.15, 8.4.0 and 9.0.0 give true. While the version fields
+        // still hold -1, the result is false.
+        return majVers > 8 || majVers >= 8 && minVers > 3 || majVers >= 8 && minVers == 3 && buildVers >= 15;
+      }
+    }
+
+    [MethodImpl(MethodImplOptions.NoInlining)]
+    public SettingsForm()
+    {
+      targetIp = "";
+      targetMac = "";
+      majVers = -1;
+      minVers = -1;
+      buildVers = -1;
+      descriptionHash = new Dictionary<Control, string>();
+      exportedLicenseKey = "";
+      importedLicenseKey = "";
+      // The designer controls must exist before the help text, handlers and combo items below are
+      // attached to them.
+      InitializeComponent();
+      try
+      {
+        string buildVersion = TurboVUi_Gateway_Client.BuildVersion;
+      }
+      catch { }
+      tabControl.TabPages.Clear();
+            AddControlDesc(panel1, "");
+            foreach (TabPage tabPage in tabControl.TabPages)
+                AddControlDesc(tabPage, "");
+            // Each description below is tied to one control instance and is shown when the mouse
+            // moves over that control.
+            AddControlDesc(textBox1, "This is the five word description label of the gateway");
+            AddControlDesc(ntpTextBox, "This is the time protocol server to use when syncing the gateway time");
+            AddControlDesc(zoneChannelAliasesControl1.ZonesChannelsTree, "Add channel and zone aliases here");
+            AddControlDesc(zoneChannelAliasesControl1.VisibleCheckBox, "This setting lets you hide specific channels");
+            AddControlDesc(ipaddressTxt, "This is the IP address of the gateway");
+            AddControlDesc(subnetTxt, "This is the subnet mask of your network");
+            AddControlDesc(gatewayTxt, "This is the gateway address of your network");
+            AddControlDesc(dhcpCheckBox, "Click on this checkbox to enable or disable DHCP on the gateway. If this is disabled then IP information must be provided above.");
+            AddControlDesc(dnsServerTxt, "This is the Domain Name Server (DNS) the gateway will use");
+            // The stated minimums are only help text. Nothing in this constructor enforces them on
+            // the NumericUpDown controls.
+            AddControlDesc(numericUpDown2, "The duration that Mars voice must be detected during the delay phase before the delay ends, minimum = 2");
+            AddControlDesc(numericUpDown1, "The delay after receiving a Mars long preamble before attempting to get confirmation, minimum = 2");
+            AddControlDesc(numericUpDown4, "The duration of no Mars voice detection during the hang phase before the hang ends, minimum = 2");
+            AddControlDesc(numericUpDown3, "The delay after we end transmitting a Mars call before starting for detection of a confirmation, minimum = 2");
+            AddControlDesc(GPSEnabled, "Enables or disables the GPS receiver inside the gateway. If enabled, it will parse GPS messages coming in on each attached radio's data port over RS-232, but the radios must be properly configured for this to have any value.");
+            AddControlDesc(minPollRate, "Consider a registered subscriber unreachable if no position has been received in this number of minutes.");
+            AddControlDesc(ARSRefreshRate, "Delay before repeating location requests for subscriber units. Specified in seconds.  Set to zero to disable sending location requests.");
+            AddControlDesc(rtpCboFrameSize, "This controls the size of audio frames used for RTP call transport. The default frame size is 40 milliseconds.");
+            // Items appear in the combo box in the order they are added here, so their indexes
+            // follow this order.
+            rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.PCMU, "PCMU (u-law 8khz)"));
+            rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.G722, "G722 (IMA ADPCM 16khz)  audio only"));
+      rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_rxtxms, "Dyn. for TX/RX 48ms"));
+      rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_rxtx80ms, "Dyn. for TX/RX 80ms"));
+      rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_tx80ms, "Dyn. for TX 80ms"));
+      rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_PCMU, "Dynamic PCMU (u-law 8khz)"));
+      // Each frame size pairs a numeric value with its display text. The "20 ms (forced)" entry is
+      // a separate item with its own value of 0, distinct from the plain 20 ms entry.
+      rtpCboFrameSize.Items.Add(new RTPFrameSize(20, "20 ms"));
+            rtpCboFrameSize.Items.Add(new RTPFrameSize(40, "40 ms"));
+      rtpCboFrameSize.Items.Add(new RTPFrameSize(0, "20 ms (forced)"));
+    }
+
+    [MethodImpl(MethodImplOptions.NoInlining)]
+    public SettingsForm(string sourceIP, GALRITIXGetSettingsResponse resp, ImageFetcher imageFetcher)
+      : this()
+    {
+      targetIp = sourceIP;
+      // This line runs outside the try block. If the response or its NetworkInfo is null, the
+      // exception leaves the constructor instead of being reported through DisplayError.
+      targetMac = resp.NetworkInfo.MACAddress;
+      Text = targetIp + " - MAC: " + targetMac;
+      try
+      {
+        // Any exception from filling in the controls is caught below and reported as a single
+        // generic message.
+        DisplayGALRITIXSettings(resp, imageFetcher);
+      }
+      catch
+      {
+        DisplayError("Unknown error reading gateway");
+        // After a failed display, writing back to the gateway is disabled, so values that were not
+        // fully loaded cannot be sent from this form.
+        writeSettingsToolStripMenuItem1.Enabled = false;
+      }
+      Icon warningIcon = Resources.warningIcon;
+      // Without the resource icon, the warning provider keeps the icon it already has.
+      if (warningIcon == null)
+        return;
+      warningProvider.Icon = warningIcon;
+    }
+
+    [MethodImpl(MethodImplOptions.NoInlining)]
+    private void AddControlDesc(Control ctrl, string desc)
+    {
+      descriptionHash[ctrl] = desc;
+      ctrl.MouseMove += new MouseEventHandler(control_MouseMove);
+    }
+
+    [MethodImpl(MethodImplOptions.NoInlining)]
+    private void DisplayError(string err)
+    {
+      toolStripStatusLabel1.Text = "Error: " + err;
+      // MessageBoxIcon.Hand is the standard error icon. The call blocks until the user closes the
+      // box.
+      MessageBox.Show(this, err, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand);
+    }
+  }
+}
