@@ -237,13 +237,13 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub txtDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.Leave
         ' Empty input stays empty. Input that can't be read as a date leaves the function's result
         ' unset, so the box ends up empty.
         txtDate.Text = AutoFormatDate(txtDate.Text)
     End Sub
 
-    Private Sub radImages_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub radImages_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radImages.CheckedChanged
         If radImages.Checked = True Then
             gbImgOpt.Enabled = True
             ' Turning on image mode restores the saved image path and defaults to plain copy.
@@ -273,17 +273,17 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub cboInstruments_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboInstruments_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboInstruments.SelectedIndexChanged
     End Sub
 
-    Private Sub btnSrcFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSrcFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSrcFile.Click
         If dlgFile.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' SafeFileName holds only the file name, without its folder.
             txtSrcFile.Text = dlgFile.SafeFileName
         End If
     End Sub
 
-    Private Sub Label10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label10.Click
 
     End Sub
 
@@ -331,11 +331,11 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub linkSaveSettings_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkSaveSettings_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkSaveSettings.LinkClicked
         SaveSettings()
     End Sub
 
-    Private Sub cboFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFormat.SelectedIndexChanged
 
         ' These cases match the exact item text added in LoadFormats, so renaming an item there
         ' needs the same change here.
@@ -368,7 +368,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub radData_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub radData_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radData.CheckedChanged
         If radData.Checked = True Then
             gbData.Enabled = True
             txtSrcData.Enabled = True
@@ -389,13 +389,13 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub btnLogBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnLogBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogBrowse.Click
         If dlgFolder.ShowDialog = Windows.Forms.DialogResult.OK Then
             txtLog.Text = dlgFolder.SelectedPath
         End If
     End Sub
 
-    Private Sub cboImageFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboImageFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboImageFormat.SelectedIndexChanged
         ' The dotted naming scheme always forces splitting off. This must match the item text in
         ' LoadImageFormats.
         If cboImageFormat.Text = "DocNumber.PageNumber" Then
@@ -406,7 +406,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub Label9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label9.Click
 
     End Sub
 
