@@ -6,6 +6,7 @@ cd "$(dirname "$0")"
 # Projects to build besides the test projects (which build what they reference).
 PROJECTS=(
   converter/App.vbproj
+  stubs/Gateway/GatewayStandIn.csproj
 )
 # Test projects; each is run from bin/Debug/net48/<project name>.dll beside it.
 TESTS=(
