@@ -11,6 +11,7 @@ PROJECTS=(
 # Test projects; each is run from bin/Debug/net48/<project name>.dll beside it.
 TESTS=(
   tests/Converter.Tests/Converter.Tests.vbproj
+  tests/SettingsTool.Tests/SettingsTool.Tests.csproj
 )
 
 RUNNER="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"

@@ -41,7 +41,9 @@ namespace GALRITIX
             // GetGALRITIXSettingsFromForm sends this copied value back.
             radioType = resp.RadioType;
             // The tabs are rebuilt from scratch on every display, so their order is the order of
-            // the Add calls below. A tab whose feature is absent simply never comes back.
+            // the Add calls below. A tab whose feature is absent simply never comes back. Focus
+            // moves to the tab strip first: Mono fails to clear pages that hold the focused control.
+            ActiveControl = tabControl;
             tabControl.TabPages.Clear();
             tabControl.TabPages.Add(generalTab);
 

@@ -486,7 +486,7 @@ namespace GALRITIX
         {
             if (this.lastDisplayedSettings.SystemType == SystemType.TurboVUiServer)
             {
-                CTIPasswordForm password = new CTIPasswordForm();
+                LoginPasswordForm password = new LoginPasswordForm();
                 if (DialogResult.OK == password.ShowDialog())
                 {
                     if (badPasswordCount == 0 && password.Password == Generated.GALRITIX.SettingsForm.Ctiadmin)
@@ -650,17 +650,6 @@ namespace GALRITIX
                     }
                 }
             }
-        }
-
-        protected override void Dispose(bool disposing)
-        {
-            // components holds designer-created items such as the timers and providers. It is null
-            // when the designer created none.
-            if (disposing && (components != null))
-            {
-                components.Dispose();
-            }
-            base.Dispose(disposing);
         }
     }
 }

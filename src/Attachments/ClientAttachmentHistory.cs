@@ -187,7 +187,7 @@ namespace GALRITIX.Attachments
             QueryMostRecentHistoryMsg msg = new QueryMostRecentHistoryMsg();
             msg.Filter = QueryHistoryFilter.Attachment;
 
-            replyMsgAttachment = null;
+            replyMostRecentMsgAttachment = null;
 
             queryMostRecentReplyEvent.Reset();
 

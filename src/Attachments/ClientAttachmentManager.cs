@@ -209,8 +209,8 @@ namespace GALRITIX.Attachments
                 RequestToSendAttachmentMsg request = new RequestToSendAttachmentMsg(attachment.fileName, attachment.fileSize, attachment.lat, attachment.lon, attachment.description, isPermanent);
                 try
                 {
-                    client.SendObject(request);
                     attachment.State = AttachmentState.Requesting;
+                    client.SendObject(request);
                     attachment.OnStatusChanged();
 
                     // A reply for another file name still sets the event, which ends this wait

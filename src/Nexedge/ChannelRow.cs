@@ -19,6 +19,13 @@ internal class ChannelRow : DataGridViewRow {
         pttIdCell = new ExtComboBoxCell();
     }
 
+    /// <summary>
+    /// An empty row for channel number <paramref name="number"/>: no name, so its combos stay
+    /// hidden until one is typed.
+    /// </summary>
+    public ChannelRow(int number) : this(new GenericChannel(number, null, Status_ChannelType.Type1, Status_SystemMode.Conventional, deleted: false, TxAniType.Ptt)) {
+    }
+
     public ChannelRow(GenericChannel chan) {
         nameCell = new DataGridViewTextBoxCell();
         channelTypeCell = new ExtComboBoxCell();

@@ -43,7 +43,8 @@ public static class EnumHelper
         return attr != null ? attr.Description : value.ToString();
     }
 
-    /// <summary>The member whose description (or name) is the text; throws when none is.</summary>
+    /// <summary>The member whose description (or name) is the text; the enum's default when none is
+    /// (as for the text of an empty combo box).</summary>
     public static T DescriptionToEnum<T>(string description) where T : struct
     {
         foreach (Enum value in Enum.GetValues(typeof(T)))
@@ -51,6 +52,6 @@ public static class EnumHelper
             if (EnumToDescription(value) == description || value.ToString() == description)
                 return (T)(object)value;
         }
-        throw new ArgumentException("No " + typeof(T).Name + " is described as '" + description + "'");
+        return default(T);
     }
 }

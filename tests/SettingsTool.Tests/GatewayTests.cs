@@ -1,0 +1,67 @@
+using System;
+using System.Linq;
+using System.Windows.Forms;
+using CustomSerializer;
+using GALRITIX;
+using TurboVUi;
+using Xunit;
+
+namespace SettingsTool.Tests;
+
+/// <summary>The protocol and the settings window against the gateway stand-in.</summary>
+[Collection("Gateway")]
+public class GatewayTests {
+    private readonly GatewayFixture gateway;
+    private readonly GALRITIXSetSettings file = new GALRITIXSetSettings();
+    private static GALRITIX_Protocol Protocol => StaticGalritixProtocol.Instance;
+
+    public GatewayTests(GatewayFixture gateway) {
+        this.gateway = gateway;
+        FileSettingsSerializer.LoadSettings(GatewayFixture.SettingsFile, file);
+    }
+
+    private string Mac => file.NetworkInfo.MACAddress;
+
+    private SettingsForm ReadForm() {
+        GALRITIXGetSettingsResponse resp = Protocol.GetSettings(GatewayFixture.Ip, Mac, file.AdminPassword, false);
+        SettingsForm form = null;
+        Assert.Empty(Ui.AnswerDialogs(() => form = new SettingsForm(GatewayFixture.Ip, resp, null)));
+        return form;
+    }
+
+    [Fact]
+    public void TheProtocolFindsTheStandInRefusesAWrongPasswordAndRestartsIt() {
+        Assert.Contains(Mac, Protocol.GetAllProbeResponses().Select(r => r.NetworkInfo.MACAddress));
+        Assert.Equal(GALRITIX_ERROR.INVALID_PASSWORD, Protocol.GetSettings(GatewayFixture.Ip, Mac, "wrong", false).error);
+        Assert.False(Protocol.ResetGateway(GatewayFixture.Ip, Mac, "wrong"));
+        Assert.True(Protocol.ResetGateway(GatewayFixture.Ip, Mac, file.AdminPassword));
+        Assert.True(gateway.Printed("restart requested"));
+    }
+
+    [Fact]
+    public void WriteSettingsStoresAChangedNameAndReadSettingsShowsIt() {
+        using SettingsForm form = ReadForm();
+        form.Show();
+        TextBox name = Ui.Get<TextBox>(form, "textBox1");
+        name.Select();
+        name.Text = "Renamed gateway";
+        Ui.AnswerDialogs(() => Ui.Get<ToolStripMenuItem>(form, "writeSettingsToolStripMenuItem1").PerformClick(), file.AdminPassword);
+        Assert.Equal("Renamed gateway", Protocol.GetSettings(GatewayFixture.Ip, Mac, file.AdminPassword, false).Name);
+
+        name.Text = "";
+        Ui.AnswerDialogs(() => Ui.Get<ToolStripMenuItem>(form, "readSettingsToolStripMenuItem1").PerformClick(), file.AdminPassword);
+        Assert.Equal("Renamed gateway", name.Text);
+    }
+
+    [Fact]
+    public void ValidationErrorsBlockTheWriteAndWarningsDoNot() {
+        SettingsForm form = ReadForm();
+        Ui.Get<TextBox>(form, "textBox1").Text = " ";
+        Assert.DoesNotContain("Enter Login Password", Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
+
+        Ui.Get<TextBox>(form, "textBox1").Text = "Warned gateway";
+        Ui.Get<NumericUpDown>(form, "minPollRate").Value = 90;
+        Assert.Contains("Enter Login Password", Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
+        Assert.Equal("Warned gateway", Protocol.GetSettings(GatewayFixture.Ip, Mac, file.AdminPassword, false).Name);
+    }
+}

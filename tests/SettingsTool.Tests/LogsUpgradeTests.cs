@@ -1,0 +1,140 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Windows.Forms;
+using CustomSerializer;
+using GALRITIX;
+using TurboVUi;
+using Xunit;
+
+namespace SettingsTool.Tests;
+
+/// <summary>
+/// The logs window, the firmware upgrade window and the admin folders' password, through the
+/// settings window's menus and buttons, against the gateway stand-in.
+/// </summary>
+[Collection("Gateway")]
+public class LogsUpgradeTests {
+    private readonly GatewayFixture gateway;
+    private readonly GALRITIXGetSettingsResponse file = new GALRITIXGetSettingsResponse();
+
+    public LogsUpgradeTests(GatewayFixture gateway) {
+        this.gateway = gateway;
+        FileSettingsSerializer.LoadSettings(GatewayFixture.SettingsFile, file);
+    }
+
+    [Fact]
+    public void OpenLogFolder_ShowsTheListingAFileAndTheOtherPort() {
+        string listing = null, url = null, text = null, adminUrl = null;
+        int started = Count("file web server (request version 1) started");
+        Drive(() => Click("openLogFolderToolStripMenuItem"), file.AdminPassword, f => {
+            if (!(f is ShowLogsForm))
+                return true;
+            ListBox list = Ui.Get<ListBox>(f, "fileList");
+            TextBox content = Ui.Get<TextBox>(f, "contentBox");
+            if (listing == null) {
+                if (!list.Items.Contains("gateway.log"))
+                    return false;
+                listing = content.Text;
+                url = Ui.Get<TextBox>(f, "urlBox").Text;
+                list.SelectedItem = "gateway.log";
+            } else if (text == null) {
+                if (!content.Text.Contains("file web server"))
+                    return false;
+                text = content.Text;
+                Ui.Get<ComboBox>(f, "portBox").SelectedIndex = 2;
+                adminUrl = Ui.Get<TextBox>(f, "urlBox").Text;
+            }
+            return gateway.Printed("web " + ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT + ": /logapi/audiofile/ listed");
+        });
+        Assert.Equal("http://127.0.0.1:" + ICUCONSTANTS.TURBOUI_SERVER_PORT + "/logapi/audiofile/", url);
+        Assert.Contains(">gateway.log</a>", listing);
+        // The window asked the gateway to start its file web server, whose log it then showed.
+        Assert.Equal(started + 1, Count("file web server (request version 1) started"));
+        Assert.Contains("file web server (request version 1) started", text);
+        Assert.Equal("http://127.0.0.1:" + ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT + "/logapi/audiofile/", adminUrl);
+    }
+
+    [Fact]
+    public void UpgradeFirmware_ReachesTheGatewayWhole() {
+        string path = Path.Combine(Path.GetTempPath(), "logs_test_firmware.agw");
+        byte[] data = new byte[100000];
+        new Random(7).NextBytes(data);
+        File.WriteAllBytes(path, data);
+        string[] answers = null;
+        Drive(() => Click("upgradeFirmware"), file.AdminPassword, f => {
+            if (!(f is UpgradeGatewayForm))
+                return true;
+            if (!Ui.Get<Button>(f, "closeButton").Enabled)
+                return false;
+            answers = Ui.Get<ListBox>(f, "answerList").Items.Cast<string>().ToArray();
+            return true;
+        }, path);
+        Assert.Single(answers);
+        Assert.StartsWith("Gateway 1: Upgrade accepted.", answers[0]);
+        Assert.True(gateway.Printed("received firmware file 'logs_test_firmware.agw' whole (100000 bytes"));
+    }
+
+    [Fact]
+    public void AdminFolders_RefuseEveryPasswordAndCountIt() {
+        SettingsForm.badPasswordCount = 0;
+        // Ctiadmin has no value: neither an empty password nor the gateway's own opens the folders.
+        List<string> closed = Drive(() => Click("openLogAudioAndArchiveFoldersToolStripMenuItem"), "", f => true);
+        closed.AddRange(Drive(() => Click("openLogAudioAndArchiveFoldersToolStripMenuItem"), file.AdminPassword, f => true));
+        Assert.Equal(2, SettingsForm.badPasswordCount);
+        Assert.Equal(2, closed.Count(c => c.Contains("MessageBox")));
+        Assert.DoesNotContain(closed, c => c.Contains("ShowLogsForm"));
+    }
+
+    private int Count(string text) {
+        lock (gateway.Lines) return gateway.Lines.Count(l => l.Contains(text));
+    }
+
+    // Reads the stand-in's settings into a settings window, as the program starts, and clicks one of its items.
+    private void Click(string item) {
+        GALRITIXGetSettingsResponse resp = StaticGalritixProtocol.Instance.GetSettings(GatewayFixture.Ip, file.NetworkInfo.MACAddress, file.AdminPassword, false);
+        using (SettingsForm form = new SettingsForm(GatewayFixture.Ip, resp, null)) {
+            form.Show();
+            object control = Ui.Get<object>(form, item);
+            if (control is ToolStripItem menuItem)
+                menuItem.PerformClick();
+            else
+                ((Button)control).PerformClick();
+        }
+    }
+
+    /// <summary>
+    /// Runs action while a timer answers the dialogs it opens: the password prompt gets password,
+    /// a file dialog fileName; any other dialog is closed once done(dialog) says so, or after 40
+    /// seconds. Gives the types of the dialogs closed.
+    /// </summary>
+    private static List<string> Drive(Action action, string password, Func<Form, bool> done, string fileName = null) {
+        List<string> closed = new List<string>();
+        DateTime deadline = DateTime.Now.AddSeconds(40);
+        Timer timer = new Timer { Interval = 200 };
+        timer.Tick += (s, e) => {
+            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) {
+                if (f is LoginPasswordForm) {
+                    Ui.Get<TextBox>(f, "textBox1").Text = password;
+                    Ui.Get<Button>(f, "button1").PerformClick();
+                } else if (fileName != null && f.GetType().FullName.EndsWith("CommonDialog+DialogForm")) {
+                    All(f).OfType<ComboBox>().First(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = fileName;
+                    All(f).OfType<Button>().First(b => b.Text == "Open").PerformClick();
+                } else if (done(f) || DateTime.Now > deadline) {
+                    closed.Add(f.GetType().FullName);
+                    f.Close();
+                }
+            }
+        };
+        timer.Start();
+        try {
+            action();
+        } finally {
+            timer.Dispose();
+        }
+        return closed;
+    }
+
+    private static IEnumerable<Control> All(Control c) => c.Controls.Cast<Control>().SelectMany(x => new[] { x }.Concat(All(x)));
+}
