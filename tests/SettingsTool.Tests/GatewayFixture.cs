@@ -71,22 +71,25 @@ public static class Ui {
         t.GetField(name, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public) ?? Field(t.BaseType, name);
 
     /// <summary>
-    /// Runs action while a timer answers each dialog it opens: the password prompt gets password,
-    /// a file dialog gets fileName, every other dialog is closed. Gives the titles of the dialogs seen.
+    /// Runs action while a timer answers the dialogs it opens: the password prompt gets password,
+    /// a file dialog fileName; any other dialog is closed at once, or, given done, once done(dialog)
+    /// says so or after 40 seconds. Gives the types of the dialogs answered or closed.
     /// </summary>
-    public static List<string> AnswerDialogs(Action action, string password = null, string fileName = null) {
-        List<string> seen = new List<string>();
+    public static List<string> AnswerDialogs(Action action, string password = null, string fileName = null, Func<Form, bool> done = null) {
+        List<string> closed = new List<string>();
+        DateTime deadline = DateTime.Now.AddSeconds(40);
         System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer { Interval = 200 };
         timer.Tick += (s, e) => {
             foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) {
-                seen.Add(f.Text);
                 if (f is GALRITIX.LoginPasswordForm) {
+                    closed.Add(f.GetType().FullName);
                     Get<TextBox>(f, "textBox1").Text = password;
-                    f.DialogResult = DialogResult.OK;
-                } else if (fileName != null && f.GetType().Name == "DialogForm") {
-                    All(f).OfType<ComboBox>().First(c => c.DropDownStyle != ComboBoxStyle.DropDownList).Text = fileName;
+                    Get<Button>(f, "button1").PerformClick();
+                } else if (fileName != null && f.GetType().FullName.EndsWith("CommonDialog+DialogForm")) {
+                    All(f).OfType<ComboBox>().First(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = fileName;
                     All(f).OfType<Button>().First(b => b.Text == "Open" || b.Text == "Save").PerformClick();
-                } else {
+                } else if (done == null || done(f) || DateTime.Now > deadline) {
+                    closed.Add(f.GetType().FullName);
                     f.Close();
                 }
             }
@@ -97,6 +100,6 @@ public static class Ui {
         } finally {
             timer.Dispose();
         }
-        return seen;
+        return closed;
     }
 }

@@ -1,5 +1,6 @@
 using System;
 using System.Linq;
+using System.Threading;
 using System.Windows.Forms;
 using CustomSerializer;
 using GALRITIX;
@@ -39,6 +40,12 @@ public class GatewayTests {
     }
 
     [Fact]
+    public void IdentifyMakesTheGatewayBeep() {
+        Ui.AnswerDialogs(() => Protocol.Identify(GatewayFixture.Ip, file.ServerPort, Mac), file.AdminPassword);
+        Assert.True(SpinWait.SpinUntil(() => gateway.Printed("beeps to identify itself"), 10000));
+    }
+
+    [Fact]
     public void WriteSettingsStoresAChangedNameAndReadSettingsShowsIt() {
         using SettingsForm form = ReadForm();
         form.Show();
@@ -57,11 +64,11 @@ public class GatewayTests {
     public void ValidationErrorsBlockTheWriteAndWarningsDoNot() {
         SettingsForm form = ReadForm();
         Ui.Get<TextBox>(form, "textBox1").Text = " ";
-        Assert.DoesNotContain("Enter Login Password", Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
+        Assert.DoesNotContain(typeof(LoginPasswordForm).FullName, Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
 
         Ui.Get<TextBox>(form, "textBox1").Text = "Warned gateway";
         Ui.Get<NumericUpDown>(form, "minPollRate").Value = 90;
-        Assert.Contains("Enter Login Password", Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
+        Assert.Contains(typeof(LoginPasswordForm).FullName, Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
         Assert.Equal("Warned gateway", Protocol.GetSettings(GatewayFixture.Ip, Mac, file.AdminPassword, false).Name);
     }
 }

@@ -28,7 +28,7 @@ public class LogsUpgradeTests {
     public void OpenLogFolder_ShowsTheListingAFileAndTheOtherPort() {
         string listing = null, url = null, text = null, adminUrl = null;
         int started = Count("file web server (request version 1) started");
-        Drive(() => Click("openLogFolderToolStripMenuItem"), file.AdminPassword, f => {
+        Ui.AnswerDialogs(() => Click("openLogFolderToolStripMenuItem"), file.AdminPassword, done: f => {
             if (!(f is ShowLogsForm))
                 return true;
             ListBox list = Ui.Get<ListBox>(f, "fileList");
@@ -63,14 +63,14 @@ public class LogsUpgradeTests {
         new Random(7).NextBytes(data);
         File.WriteAllBytes(path, data);
         string[] answers = null;
-        Drive(() => Click("upgradeFirmware"), file.AdminPassword, f => {
+        Ui.AnswerDialogs(() => Click("upgradeFirmware"), file.AdminPassword, path, f => {
             if (!(f is UpgradeGatewayForm))
                 return true;
             if (!Ui.Get<Button>(f, "closeButton").Enabled)
                 return false;
             answers = Ui.Get<ListBox>(f, "answerList").Items.Cast<string>().ToArray();
             return true;
-        }, path);
+        });
         Assert.Single(answers);
         Assert.StartsWith("Gateway 1: Upgrade accepted.", answers[0]);
         Assert.True(gateway.Printed("received firmware file 'logs_test_firmware.agw' whole (100000 bytes"));
@@ -80,8 +80,8 @@ public class LogsUpgradeTests {
     public void AdminFolders_RefuseEveryPasswordAndCountIt() {
         SettingsForm.badPasswordCount = 0;
         // Ctiadmin has no value: neither an empty password nor the gateway's own opens the folders.
-        List<string> closed = Drive(() => Click("openLogAudioAndArchiveFoldersToolStripMenuItem"), "", f => true);
-        closed.AddRange(Drive(() => Click("openLogAudioAndArchiveFoldersToolStripMenuItem"), file.AdminPassword, f => true));
+        List<string> closed = Ui.AnswerDialogs(() => Click("openLogAudioAndArchiveFoldersToolStripMenuItem"), "", done: f => true);
+        closed.AddRange(Ui.AnswerDialogs(() => Click("openLogAudioAndArchiveFoldersToolStripMenuItem"), file.AdminPassword, done: f => true));
         Assert.Equal(2, SettingsForm.badPasswordCount);
         Assert.Equal(2, closed.Count(c => c.Contains("MessageBox")));
         Assert.DoesNotContain(closed, c => c.Contains("ShowLogsForm"));
@@ -103,38 +103,4 @@ public class LogsUpgradeTests {
                 ((Button)control).PerformClick();
         }
     }
-
-    /// <summary>
-    /// Runs action while a timer answers the dialogs it opens: the password prompt gets password,
-    /// a file dialog fileName; any other dialog is closed once done(dialog) says so, or after 40
-    /// seconds. Gives the types of the dialogs closed.
-    /// </summary>
-    private static List<string> Drive(Action action, string password, Func<Form, bool> done, string fileName = null) {
-        List<string> closed = new List<string>();
-        DateTime deadline = DateTime.Now.AddSeconds(40);
-        Timer timer = new Timer { Interval = 200 };
-        timer.Tick += (s, e) => {
-            foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) {
-                if (f is LoginPasswordForm) {
-                    Ui.Get<TextBox>(f, "textBox1").Text = password;
-                    Ui.Get<Button>(f, "button1").PerformClick();
-                } else if (fileName != null && f.GetType().FullName.EndsWith("CommonDialog+DialogForm")) {
-                    All(f).OfType<ComboBox>().First(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = fileName;
-                    All(f).OfType<Button>().First(b => b.Text == "Open").PerformClick();
-                } else if (done(f) || DateTime.Now > deadline) {
-                    closed.Add(f.GetType().FullName);
-                    f.Close();
-                }
-            }
-        };
-        timer.Start();
-        try {
-            action();
-        } finally {
-            timer.Dispose();
-        }
-        return closed;
-    }
-
-    private static IEnumerable<Control> All(Control c) => c.Controls.Cast<Control>().SelectMany(x => new[] { x }.Concat(All(x)));
 }
