@@ -305,52 +305,40 @@ Partial Public Class frmMain
     End Function
 
     Public Sub LoadDepartments()
-        Dim dt As New DataTable
-        Dim dr As DataRow
-        Dim sText As String = cboDepartments.Text
-
-        conPage = New OleDbConnection("Provider=SQLOLEDB.1;Persist Security Info=False;Integrated Security=SSPI;Initial Catalog=" & txtDestDatabase.Text & ";Data Source=" & txtDestSQL.Text & ";")
-        conPage.Open()
-        Dim da As New OleDbDataAdapter("SELECT DepartmentID, [Name] FROM Departments ORDER BY [Name]", conPage)
-        da.Fill(dt)
-        da.Dispose()
-        conPage.Close()
-        conPage.Dispose()
-
-        ' The blank first row, as in LoadMode, lets the box show no department.
-        dr = dt.NewRow
-        dr.Item("Name") = ""
-        dt.Rows.InsertAt(dr, 0)
-
-        cboDepartments.DataSource = dt
-        cboDepartments.DisplayMember = "Name"
-        cboDepartments.ValueMember = "DepartmentID"
-        ' Set after DataSource so the text shown before can select its row.
-        cboDepartments.Text = sText
+        LoadLookup(cboDepartments, "Departments", "DepartmentID")
     End Sub
 
     Public Sub LoadInstruments()
+        LoadLookup(cboInstruments, "Instruments", "InstrumentID")
+    End Sub
+
+    ''' <summary>
+    ''' Fills a lookup box with the IDs and names of a table of the destination database.
+    ''' </summary>
+    Private Sub LoadLookup(ByVal cbo As ComboBox, ByVal sTable As String, ByVal sIDColumn As String)
         Dim dt As New DataTable
         Dim dr As DataRow
-        Dim sText As String = cboInstruments.Text
+        Dim sText As String = cbo.Text
 
         conPage = New OleDbConnection("Provider=SQLOLEDB.1;Persist Security Info=False;Integrated Security=SSPI;Initial Catalog=" & txtDestDatabase.Text & ";Data Source=" & txtDestSQL.Text & ";")
         conPage.Open()
-        Dim da As New OleDbDataAdapter("SELECT InstrumentID, [Name] FROM Instruments ORDER BY [Name]", conPage)
+        Dim da As New OleDbDataAdapter("SELECT " & sIDColumn & ", [Name] FROM " & sTable & " ORDER BY [Name]", conPage)
         da.Fill(dt)
         da.Dispose()
         conPage.Close()
         conPage.Dispose()
 
-        ' The blank first row has no InstrumentID, so GetInstrumentID gives 0 for it.
+        ' The blank first row, as in LoadMode, lets the box show no choice; it has no ID, so
+        ' GetInstrumentID gives 0 for it.
         dr = dt.NewRow
         dr.Item("Name") = ""
         dt.Rows.InsertAt(dr, 0)
 
-        cboInstruments.DataSource = dt
-        cboInstruments.DisplayMember = "Name"
-        cboInstruments.ValueMember = "InstrumentID"
-        cboInstruments.Text = sText
+        cbo.DataSource = dt
+        cbo.DisplayMember = "Name"
+        cbo.ValueMember = sIDColumn
+        ' Set after DataSource so the text shown before can select its row.
+        cbo.Text = sText
     End Sub
 
     ''' <summary>
