@@ -45,6 +45,7 @@ namespace GALRITIX
             | System.Windows.Forms.AnchorStyles.Right)));
             this.urlBox.Location = new System.Drawing.Point(66, 12);
             this.urlBox.Name = "urlBox";
+            this.urlBox.ReadOnly = true;
             this.urlBox.Size = new System.Drawing.Size(508, 20);
             this.urlBox.TabIndex = 1;
             // 

@@ -11,7 +11,8 @@ namespace GALRITIX
 {
     /// <summary>
     /// Asks the gateway to start its file web server, then shows what the log address returns:
-    /// the gateway's listing of log files. A listed file's text is shown by choosing it.
+    /// the gateway's listing of log files. A listed file's text is shown by choosing it. The address is
+    /// read-only: only the port box changes it, so no other port than those it offers is reached.
     /// </summary>
     public partial class ShowLogsForm : Form
     {
@@ -29,8 +30,11 @@ namespace GALRITIX
             this.mac = mac;
             this.password = password;
 
-            // Index 1 is the server port and index 2 the admin port, as SettingsForm chooses them.
-            this.portBox.Items.AddRange(new object[] { "80", ICUCONSTANTS.TURBOUI_SERVER_PORT.ToString(), ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT.ToString() });
+            // Index 1 is the server port and index 2 the admin port, as SettingsForm chooses them; the admin
+            // port is offered only to a window opened on it, behind the admin check.
+            this.portBox.Items.AddRange(new object[] { "80", ICUCONSTANTS.TURBOUI_SERVER_PORT.ToString() });
+            if (portIndex == 2)
+                this.portBox.Items.Add(ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT.ToString());
             this.urlBox.Text = url;
             this.portBox.SelectedIndex = portIndex;
             this.portBox.SelectedIndexChanged += new EventHandler(this.portBox_SelectedIndexChanged);
@@ -46,7 +50,8 @@ namespace GALRITIX
                         return;
                     if (t.IsFaulted || !t.Result)
                         this.statusLabel.Text = "The gateway did not start its file web server.";
-                    Fetch(this.urlBox.Text, true);
+                    else
+                        Fetch(this.urlBox.Text, true);
                 }, TaskScheduler.FromCurrentSynchronizationContext());
         }
 

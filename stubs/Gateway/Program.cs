@@ -7,7 +7,9 @@
 // - TCP on the same port: the same requests, framed as AsyncSocket.ObjectFrame;
 // - TCP on its settings' ServerPort: TurboVUi client sessions (login, beep, attachments, history,
 //   firmware upgrade);
-// - HTTP on ICUCONSTANTS.TURBOUI_SERVER_PORT and TURBOUI_SERVER_ADMIN_PORT: its log folder.
+// - HTTP on ICUCONSTANTS.TURBOUI_SERVER_PORT and TURBOUI_SERVER_ADMIN_PORT: its log folder, once a
+//   file web server request with its password was accepted; before that and after a refused one,
+//   a refusal (403).
 // Every "...Licensed" flag is reported false, and an imported licence key unlocks nothing.
 // Usage: GatewayStandIn.exe <settings file> [--address 127.0.0.1] [--logs <folder>]
 using System;
@@ -32,6 +34,7 @@ public static class Program
     private static GALRITIXGetSettingsResponse settings;
     private static IPAddress address = IPAddress.Loopback;
     private static string logFolder = Path.Combine(Path.GetTempPath(), "GatewayStandIn", "logs");
+    private static volatile bool webServerStarted;
 
     public static int Main(string[] args)
     {
@@ -184,6 +187,8 @@ public static class Program
             if (error != GALRITIX_ERROR.NONE)
             {
                 Log(from + ": " + request.GetType().Name + " refused: " + error);
+                if (request is GALRITIXStartFileWebServerRequest)
+                    webServerStarted = false;
                 return request is GALRITIXGetSettings
                     ? new GALRITIXGetSettingsResponse { error = error, NetworkInfo = settings.NetworkInfo }
                     : new GALRITIXSetSettingsResponse { error = error };
@@ -208,6 +213,7 @@ public static class Program
                     Log(from + ": would start its Samba share");
                     break;
                 case GALRITIXStartFileWebServerRequest web:
+                    webServerStarted = true;
                     Log(from + ": file web server (request version " + web.WebServerRequestVersion + ") started: http://" + address + ":"
                         + ICUCONSTANTS.TURBOUI_SERVER_PORT + "/logapi/audiofile/");
                     break;
@@ -420,14 +426,20 @@ public static class Program
         }) { IsBackground = true, Name = "web " + port }.Start();
     }
 
-    /// <summary>A path ending in "/" lists the log folder (relative links); else its last part names a file.</summary>
+    /// <summary>Once started, a path ending in "/" lists the log folder (relative links); else its last part names a file.</summary>
     private static void ServeLogRequest(HttpListenerContext context, int port)
     {
         string path = context.Request.Url.AbsolutePath;
         string[] files = Directory.GetFiles(logFolder).Select(Path.GetFileName).OrderBy(f => f).ToArray();
         string body, contentType = "text/plain; charset=utf-8";
         int status = 200;
-        if (path.EndsWith("/"))
+        if (!webServerStarted)
+        {
+            Log("web " + port + ": " + path + " refused: the file web server was not started");
+            status = 403;
+            body = "The file web server was not started.";
+        }
+        else if (path.EndsWith("/"))
         {
             body = "<html><body><pre>" + string.Concat(files.Select(f => "<a href=\"" + Uri.EscapeDataString(f) + "\">" + WebUtility.HtmlEncode(f) + "</a>\n"))
                 + "</pre></body></html>";

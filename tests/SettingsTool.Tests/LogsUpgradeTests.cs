@@ -25,8 +25,9 @@ public class LogsUpgradeTests {
     }
 
     [Fact]
-    public void OpenLogFolder_ShowsTheListingAFileAndTheOtherPort() {
-        string listing = null, url = null, text = null, adminUrl = null;
+    public void OpenLogFolder_ShowsTheListingAndAFileWithoutTheAdminPort() {
+        string listing = null, url = null, text = null;
+        object[] ports = null;
         int started = Count("file web server (request version 1) started");
         Ui.AnswerDialogs(() => Click("openLogFolderToolStripMenuItem"), file.AdminPassword, done: f => {
             if (!(f is ShowLogsForm))
@@ -38,22 +39,34 @@ public class LogsUpgradeTests {
                     return false;
                 listing = content.Text;
                 url = Ui.Get<TextBox>(f, "urlBox").Text;
+                ports = Ui.Get<ComboBox>(f, "portBox").Items.Cast<object>().ToArray();
                 list.SelectedItem = "gateway.log";
-            } else if (text == null) {
-                if (!content.Text.Contains("file web server"))
-                    return false;
-                text = content.Text;
-                Ui.Get<ComboBox>(f, "portBox").SelectedIndex = 2;
-                adminUrl = Ui.Get<TextBox>(f, "urlBox").Text;
+                return false;
             }
-            return gateway.Printed("web " + ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT + ": /logapi/audiofile/ listed");
+            text = content.Text;
+            return text.Contains("file web server");
         });
         Assert.Equal("http://127.0.0.1:" + ICUCONSTANTS.TURBOUI_SERVER_PORT + "/logapi/audiofile/", url);
         Assert.Contains(">gateway.log</a>", listing);
         // The window asked the gateway to start its file web server, whose log it then showed.
         Assert.Equal(started + 1, Count("file web server (request version 1) started"));
         Assert.Contains("file web server (request version 1) started", text);
-        Assert.Equal("http://127.0.0.1:" + ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT + "/logapi/audiofile/", adminUrl);
+        // Opened from the plain menu item, the window offers no admin port.
+        Assert.DoesNotContain(ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT.ToString(), ports);
+    }
+
+    [Fact]
+    public void OpenLogFolder_WrongPassword_ListsNothing() {
+        string status = null;
+        int listed = Count("/logapi/audiofile/ listed");
+        Ui.AnswerDialogs(() => Click("openLogFolderToolStripMenuItem"), "wrong", done: f => {
+            if (!(f is ShowLogsForm))
+                return true;
+            status = Ui.Get<Label>(f, "statusLabel").Text;
+            return status.Contains("did not start") && Ui.Get<ListBox>(f, "fileList").Items.Count == 0;
+        });
+        Assert.Equal("The gateway did not start its file web server.", status);
+        Assert.Equal(listed, Count("/logapi/audiofile/ listed"));
     }
 
     [Fact]
