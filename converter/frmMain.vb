@@ -403,8 +403,8 @@ Partial Public Class frmMain
         Dim cmd As New OdbcCommand("SELECT * FROM [" & txtSrcFile.Text & "]", con)
         Dim rdr As OdbcDataReader = cmd.ExecuteReader()
         Dim cmdSQL As OleDbCommand
-        ' The documents met in this run: True when their rows are converted, False when skipped.
-        Dim docs As New Dictionary(Of String, Boolean)
+        ' The documents met in this run and their IDs: 0 for those skipped.
+        Dim docs As New Dictionary(Of String, Integer)
         Dim iFormDept As Integer = GetDepartmentID(conSQL, cboDepartments.Text)
         Dim iFormInst As Integer = GetInstrumentIDByName(conSQL, cboInstruments.Text)
         Dim sDocNum, sKey, sRawDate, sDate, sNotes, sParty, sLegal As String
@@ -437,7 +437,7 @@ Partial Public Class frmMain
                     If iDocID <> 0 And mDataMode <> "Update" Then
                         WriteLogEntry("Document " & sDocNum & " already exists - skipped")
                         mWarning = True
-                        docs.Add(sKey, False)
+                        docs.Add(sKey, 0)
                     Else
                         If sRawDate <> "" And sDate = "" Then
                             WriteLogEntry("Document " & sDocNum & ": date """ & sRawDate & """ can't be read - left empty")
@@ -458,12 +458,13 @@ Partial Public Class frmMain
                         cmdSQL.Parameters.AddWithValue("@DepartmentID", iDept)
                         cmdSQL.ExecuteNonQuery()
                         cmdSQL.Dispose()
-                        docs.Add(sKey, True)
+                        If iDocID = 0 Then iDocID = GetDocID(conSQL, sDocNum, iDept)
+                        docs.Add(sKey, iDocID)
                     End If
                 End If
 
-                If docs.ContainsKey(sKey) AndAlso docs(sKey) Then
-                    iDocID = GetDocID(conSQL, sDocNum, iDept)
+                If docs.ContainsKey(sKey) AndAlso docs(sKey) <> 0 Then
+                    iDocID = docs(sKey)
                     sParty = Trim(rdr!PartyName & "")
                     If sParty <> "" AndAlso GetPartyID(conSQL, sDocNum, sParty, rdr!PartyType & "", rdr!SortOrder & "", iDept) = 0 Then
                         cmdSQL = New OleDbCommand("INSERT INTO Parties (DocID, PartyName, PartyType, SortOrder) VALUES (?, ?, ?, ?)", conSQL)
