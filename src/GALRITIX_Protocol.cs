@@ -118,7 +118,10 @@ namespace GALRITIX
 
             Thread.Sleep(1000);
 
-            return probeResponses.ToArray();
+            lock (typeof(GALRITIX_Protocol))
+            {
+                return probeResponses.ToArray();
+            }
         }
         
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -151,8 +154,8 @@ namespace GALRITIX
             if (client.IsConnected())
             {
                 client.SendObject(new BeepMsg());
-                client.Disconnect();
             }
+            client.Disconnect();
         }
         
         [MethodImpl(MethodImplOptions.NoInlining)]
@@ -221,7 +224,7 @@ namespace GALRITIX
                 }
             }
 
-            // try UDP if not a broadcast message
+            // try UDP, to the gateway's address only, if the message names its MAC
             if ( !String.IsNullOrEmpty(mac))
             {
                 udpResponseObject = null;
@@ -229,8 +232,8 @@ namespace GALRITIX
                 udpResponseEvent.Set();
                 udpResponseEvent.Reset();
 
-                // send the UDP broadcast
-                if (SendUdpBroadcast(message))
+                // send the UDP datagram
+                if (SendUdpBroadcast(message, ip))
                 {
                     // wait for a signal
                     udpResponseEvent.WaitOne(waitTimeout);
@@ -253,7 +256,7 @@ namespace GALRITIX
         }
 
         [MethodImpl(MethodImplOptions.NoInlining)]
-        private bool SendUdpBroadcast(object obj)
+        private bool SendUdpBroadcast(object obj, string ip = null)
         {
             if (udpRecv != null)
             {
@@ -266,7 +269,11 @@ namespace GALRITIX
 
                 try
                 {
-                    udpRecv.SendBroadcast(bytes.ToArray(), (int) GALRITIX_Global.GALRITIXPortTx);
+                    // A message carrying the password goes to its gateway's address alone, never to the whole network.
+                    if (ip == null)
+                        udpRecv.SendBroadcast(bytes.ToArray(), (int) GALRITIX_Global.GALRITIXPortTx);
+                    else
+                        udpRecv.SendTo(bytes.ToArray(), new IPEndPoint(IPAddress.Parse(ip), (int) GALRITIX_Global.GALRITIXPortTx));
                     return true;
                 } 
                 catch

@@ -77,9 +77,16 @@ namespace GALRITIX
                 GALRITIXGetSettingsResponse response = StaticGalritixProtocol.Instance.GetSettings(this.targetIp, this.targetMac, password,
                     true);
 
-                this.windowsProductName.Text = response.OsProductName;
-                this.windowsVersionNumber.Text = response.OsVersion;
-                this.windowsLicenseStatus.Text = response.OsLicenseStatus;
+                if (response == null)
+                {
+                    DisplayError(Generated.GALRITIX.SettingsForm.Gateway_did_not_respond_);
+                }
+                else
+                {
+                    this.windowsProductName.Text = response.OsProductName;
+                    this.windowsVersionNumber.Text = response.OsVersion;
+                    this.windowsLicenseStatus.Text = response.OsLicenseStatus;
+                }
 
                 // The protocol keeps the last password it used. Clearing it straight after the
                 // call keeps the password from lingering in the singleton.

@@ -20,6 +20,7 @@ internal class TreeNodeEnhancedChan : TreeNode {
         get => enhancedUIScanChannel.name;
         set {
             enhancedUIScanChannel.name = value;
+            base.Name = value;
             Text = value;
         }
     }

@@ -22,6 +22,7 @@ public class TreeNodeEnhancedGroup : TreeNode {
         get => scanGroup.name;
         set {
             scanGroup.name = value;
+            base.Name = value;
             if (imageAttachment != null) {
                 imageAttachment.Title = value;
             }

@@ -56,7 +56,8 @@ internal class ChannelRow : DataGridViewRow {
 
     /// <summary>
     /// The cell argument is ignored; visibility is recomputed from the current values. A row with
-    /// an empty name hides every combo, and the PTT ID combo shows only for digital channels.
+    /// an empty name hides every combo, and the PTT ID combo (the analog transmit ID) shows only for
+    /// analog channels.
     /// </summary>
     public void OnCellChange(DataGridViewCell cell) {
         if (hasLoaded) {
@@ -64,7 +65,7 @@ internal class ChannelRow : DataGridViewRow {
             var isDigital = (string)channelTypeCell.Value == "Type II (Digital)";
             channelTypeCell.Visible = hasName;
             systemModeCell.Visible = hasName;
-            pttIdCell.Visible = hasName && isDigital;
+            pttIdCell.Visible = hasName && !isDigital;
         }
     }
 

@@ -2,8 +2,9 @@
 // tool can find, read, write, restart and exchange pictures with, on loopback only. It holds the
 // settings of the file named on its command line (CustomSerializer.FileSettingsSerializer format) in
 // memory and prints one line for each request it handles. It answers:
-// - UDP on GALRITIX_Global.GALRITIXPortTx: probes and requests, answered by a loopback broadcast
-//   (127.255.255.255) to GALRITIXPortRx, framed as GALRITIX_Protocol frames them (CRC32, payload);
+// - UDP on GALRITIX_Global.GALRITIXPortTx: probes and requests, answered to the sender's address on
+//   GALRITIXPortRx (a reply may carry the settings and their password), framed as GALRITIX_Protocol
+//   frames them (CRC32, payload);
 // - TCP on the same port: the same requests, framed as AsyncSocket.ObjectFrame;
 // - TCP on its settings' ServerPort: TurboVUi client sessions (login, beep, attachments, history,
 //   firmware upgrade);
@@ -137,7 +138,7 @@ public static class Program
         if (reply == null)
             return;
         byte[] payload = CompactSerializer.Serialize(reply);
-        udp.SendBroadcast(BitConverter.GetBytes(Crc32.ComputeChecksum(payload)).Concat(payload).ToArray(), GALRITIX_Global.GALRITIXPortRx);
+        udp.SendTo(BitConverter.GetBytes(Crc32.ComputeChecksum(payload)).Concat(payload).ToArray(), new IPEndPoint(remote.Address, GALRITIX_Global.GALRITIXPortRx));
     }
 
     private static void ServeSettingsConnection(TcpClient client)

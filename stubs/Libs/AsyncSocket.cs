@@ -161,6 +161,12 @@ public class UDPAsyncSocket : IDisposable
         }
     }
 
+    /// <summary>Sends the datagram to one address and port.</summary>
+    public void SendTo(byte[] data, IPEndPoint endPoint)
+    {
+        udp.Send(data, data.Length, endPoint);
+    }
+
     public void Dispose()
     {
         disposed = true;

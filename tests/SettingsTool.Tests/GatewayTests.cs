@@ -1,5 +1,7 @@
 using System;
 using System.Linq;
+using System.Net;
+using System.Net.Sockets;
 using System.Threading;
 using System.Windows.Forms;
 using CustomSerializer;
@@ -37,6 +39,22 @@ public class GatewayTests {
         Assert.False(Protocol.ResetGateway(GatewayFixture.Ip, Mac, "wrong"));
         Assert.True(Protocol.ResetGateway(GatewayFixture.Ip, Mac, file.AdminPassword));
         Assert.True(gateway.Printed("restart requested"));
+    }
+
+    [Fact]
+    public void WithoutTcp_TheRequestGoesByUdpToTheGatewaysAddressAlone() {
+        using UdpClient requests = Broadcasts(GALRITIX_Global.GALRITIXPortTx), replies = Broadcasts(GALRITIX_Global.GALRITIXPortRx);
+        // The stand-in takes TCP on 127.0.0.1 alone, and UDP on every loopback address.
+        Assert.Equal(GALRITIX_ERROR.NONE, Protocol.GetSettings("127.0.0.2", Mac, file.AdminPassword, false).error);
+        Assert.Equal(0, requests.Available + replies.Available);
+    }
+
+    // What another host sees of the broadcasts to a port.
+    private static UdpClient Broadcasts(int port) {
+        UdpClient udp = new UdpClient();
+        udp.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
+        udp.Client.Bind(new IPEndPoint(IPAddress.Parse("127.255.255.255"), port));
+        return udp;
     }
 
     [Fact]

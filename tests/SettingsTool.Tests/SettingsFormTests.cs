@@ -119,9 +119,21 @@ public class SettingsFormTests {
         GenericChannel chan = Assert.Single(ctrl.GetChannels());
         Assert.Equal((3, "Dispatch", Status_ChannelType.Type2, Status_SystemMode.Trunked, TxAniType.Beep), (chan.Number, chan.Name, chan.Type, chan.SystemMode, chan.AnalogTransmitAniMode));
         Assert.False(((ExtComboBoxCell)grid.Rows[0].Cells[1]).Visible);
+        Assert.False(((ExtComboBoxCell)grid.Rows[2].Cells[3]).Visible);
 
         grid.Rows[4].Cells[0].Value = "Yard";
         Assert.Equal(new[] { 3, 5 }, ctrl.GetChannels().Select(c => c.Number));
         Assert.True(((ExtComboBoxCell)grid.Rows[4].Cells[1]).Visible);
+        // The PTT ID setting is the analog transmit ID: shown for the analog (Type I) channel only.
+        Assert.True(((ExtComboBoxCell)grid.Rows[4].Cells[3]).Visible);
+    }
+
+    [Fact]
+    public void RefreshLicenceStatus_NoGatewayAnswers_SaysSoAndForgetsThePassword() {
+        SettingsForm form = null;
+        Assert.Empty(Ui.AnswerDialogs(() => form = new SettingsForm("127.0.0.1", Mototrbo(), null)));
+        Ui.AnswerDialogs(() => Ui.Call(form, "refreshLicenseStatus_Click", null, System.EventArgs.Empty), "pw1");
+        Assert.Equal("Error: Gateway did not respond.", Ui.Get<ToolStripStatusLabel>(form, "toolStripStatusLabel1").Text);
+        Assert.Equal("", StaticGalritixProtocol.Instance.Lastpassword);
     }
 }

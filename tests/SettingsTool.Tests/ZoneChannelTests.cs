@@ -50,6 +50,8 @@ public class ZoneChannelTests {
             Assert.True(Rename(control.ZonesChannelsTree, title, "Dispatch"));
             Assert.True(Rename(control.ZonesChannelsTree, group, "North field"));
             Assert.True(Rename(control.ZonesChannelsTree, group.Nodes[0], "Ops scan"));
+            Assert.Same(group, control.ZonesChannelsTree.Nodes.Find("North field", true).Single());
+            Assert.Same(group.Nodes[0], control.ZonesChannelsTree.Nodes.Find("Ops scan", true).Single());
         });
         Assert.Equal("Dispatch", sent.EnhancedUITitle);
         Assert.Equal("North field", sent.EnhancedUIScanGroups.Single().name);
