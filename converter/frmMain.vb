@@ -218,62 +218,66 @@ Partial Public Class frmMain
 
         Me.Cursor = Cursors.WaitCursor
         SetFormState(False)
-        ' Append mode creates log.txt if it is missing and otherwise adds to the end, so earlier
-        ' runs are kept.
-        mLogFile = New IO.FileStream(log & "log.txt", IO.FileMode.Append)
-        mLogWriter = New IO.StreamWriter(mLogFile)
+        Try
+            ' Append mode creates log.txt if it is missing and otherwise adds to the end, so earlier
+            ' runs are kept.
+            mLogFile = New IO.FileStream(log & "log.txt", IO.FileMode.Append)
+            mLogWriter = New IO.StreamWriter(mLogFile)
 
-        ' Each run starts without warnings.
-        mWarning = False
-        WriteLogEntry("Begin conversion [" & Now.ToShortDateString & " " & Now.ToLongTimeString & "]")
-        ' The text driver is opened only for data runs, and it is closed under the same check at
-        ' the end.
-        If radData.Checked Then
-            ' connect to the text driver
-            con.ConnectionString = "Driver={Microsoft Text-Treiber (*.txt; *.csv)};dbq=" & src
-            con.Open()
-        End If
-        'connect to SQL
-        conSQL.ConnectionString = "Provider=SQLOLEDB.1;Persist Security Info=False;Integrated Security=SSPI;Initial Catalog=" & db & ";Data Source=" & dest & ";"
-        conSQL.Open()
-        'convert documents
-        If cboMode.Text = "Documents exist - update records" Then
-            mDataMode = "Update"
-        Else
-            mDataMode = "Insert"
-        End If
-        If radData.Checked Then
-            WriteLogEntry("Converting documents...")
-            If cboFormat.Text = "Format 3" Then 'only these have an instrument number
-                ConvertInstruments(con, conSQL)
+            ' Each run starts without warnings.
+            mWarning = False
+            WriteLogEntry("Begin conversion [" & Now.ToShortDateString & " " & Now.ToLongTimeString & "]")
+            ' The text driver is opened only for data runs, and it is closed under the same check at
+            ' the end.
+            If radData.Checked Then
+                ' connect to the text driver
+                con.ConnectionString = "Driver={Microsoft Text-Treiber (*.txt; *.csv)};dbq=" & src
+                con.Open()
             End If
-            ConvertData(con, conSQL)
-        End If
-        ' convert images
-        If radImages.Checked Then
-            WriteLogEntry("Converting Images...")
-            ' The image format must match one of these texts exactly; any other value converts no
-            ' images.
-            If cboImageFormat.Text = "DocNumber-PageNumber.tif" Then
-                ConvertImages(conSQL)
-            ElseIf cboImageFormat.Text = "DocNumber.PageNumber" Then
-                ConvertImagesAlt(conSQL)
+            'connect to SQL
+            conSQL.ConnectionString = "Provider=SQLOLEDB.1;Persist Security Info=False;Integrated Security=SSPI;Initial Catalog=" & db & ";Data Source=" & dest & ";"
+            conSQL.Open()
+            'convert documents
+            If cboMode.Text = "Documents exist - update records" Then
+                mDataMode = "Update"
+            Else
+                mDataMode = "Insert"
             End If
-        End If
+            If radData.Checked Then
+                WriteLogEntry("Converting documents...")
+                If cboFormat.Text = "Format 3" Then 'only these have an instrument number
+                    ConvertInstruments(con, conSQL)
+                End If
+                ConvertData(con, conSQL)
+            End If
+            ' convert images
+            If radImages.Checked Then
+                WriteLogEntry("Converting Images...")
+                ' The image format must match one of these texts exactly; any other value converts no
+                ' images.
+                If cboImageFormat.Text = "DocNumber-PageNumber.tif" Then
+                    ConvertImages(conSQL)
+                ElseIf cboImageFormat.Text = "DocNumber.PageNumber" Then
+                    ConvertImagesAlt(conSQL)
+                End If
+            End If
 
-        WriteLogEntry("End conversion [" & Now.ToShortDateString & " " & Now.ToLongTimeString & "]" & Environment.NewLine & Environment.NewLine)
-        mLogWriter.Flush()
-        mLogWriter.Close()
-
-        UpdateStatus("Conversion complete!", True)
-        Me.Cursor = Cursors.Default
-        SetFormState(True)
-        If radData.Checked Then
-            con.Close()
-            con.Dispose()
-        End If
-        conSQL.Close()
-        conSQL.Dispose()
+            WriteLogEntry("End conversion [" & Now.ToShortDateString & " " & Now.ToLongTimeString & "]" & Environment.NewLine & Environment.NewLine)
+            mLogWriter.Flush()
+            UpdateStatus("Conversion complete!", True)
+        Finally
+            ' A failed run, even one whose log.txt could not be opened, also frees the log and both
+            ' connections and gives the window back; its error still reaches the caller.
+            If mLogWriter IsNot Nothing Then mLogWriter.Close()
+            Me.Cursor = Cursors.Default
+            SetFormState(True)
+            If radData.Checked Then
+                con.Close()
+                con.Dispose()
+            End If
+            conSQL.Close()
+            conSQL.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
