@@ -38,7 +38,7 @@ public class GatewayTests {
         Assert.Equal(GALRITIX_ERROR.INVALID_PASSWORD, Protocol.GetSettings(GatewayFixture.Ip, Mac, "wrong", false).error);
         Assert.False(Protocol.ResetGateway(GatewayFixture.Ip, Mac, "wrong"));
         Assert.True(Protocol.ResetGateway(GatewayFixture.Ip, Mac, file.AdminPassword));
-        Assert.True(gateway.Printed("restart requested"));
+        Assert.True(SpinWait.SpinUntil(() => gateway.Printed("restart requested"), 10000));
     }
 
     [Fact]

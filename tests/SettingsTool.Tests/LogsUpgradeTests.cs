@@ -2,6 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
+using System.Threading;
 using System.Windows.Forms;
 using CustomSerializer;
 using GALRITIX;
@@ -86,7 +87,7 @@ public class LogsUpgradeTests {
         });
         Assert.Single(answers);
         Assert.StartsWith("Gateway 1: Upgrade accepted.", answers[0]);
-        Assert.True(gateway.Printed("received firmware file 'logs_test_firmware.agw' whole (100000 bytes"));
+        Assert.True(SpinWait.SpinUntil(() => gateway.Printed("received firmware file 'logs_test_firmware.agw' whole (100000 bytes"), 10000));
     }
 
     [Fact]
