@@ -33,6 +33,7 @@ namespace GALRITIX.Attachments
         public float lon;
 
         public string description;
+        public bool isPermanent;
         private AttachmentState state;
         private string failReason;
         public AttachmentState State 

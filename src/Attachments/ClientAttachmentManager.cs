@@ -65,6 +65,7 @@ namespace GALRITIX.Attachments
         public AttachmentItem PrepareAttachment(Stream attachmentStream, string fileName, long fileSize, float lat, float lon, string description, bool isPermanent)
         {
             AttachmentItem item = new AttachmentItem(fileName, attachmentStream, fileSize, lat, lon, description);
+            item.isPermanent = isPermanent;
 
             lock (attachmentQueue)
             {
@@ -75,9 +76,7 @@ namespace GALRITIX.Attachments
             isStopped = false;
             if (queueProcessIsRunning == false)
             {
-                // The isPermanent of the call that starts the loop is passed to every stream and
-                // end message it sends until the loop ends.
-                Task.Run(() => queueProcess(isPermanent));
+                Task.Run(() => queueProcess());
             }
             else
             {
@@ -102,7 +101,7 @@ namespace GALRITIX.Attachments
             }
         }
 
-        private void queueProcess(bool isPermanent)
+        private void queueProcess()
         {
             // The flag is set only once the task runs, so two calls in quick succession can each
             // start a loop.
@@ -129,9 +128,9 @@ namespace GALRITIX.Attachments
                     if (attachment != null)
                     {
 
-                        // Always passes true as the permanent flag in the request, independent of
-                        // the loop's isPermanent.
-                        SendAttachmentRequest(true);
+                        // Each item's own permanent flag goes with its request, stream and end
+                        // messages.
+                        SendAttachmentRequest(attachment.isPermanent);
 
                         // Only a positive reply moves the state to Sending; timeout, refusal or no
                         // login leaves it elsewhere and the item is marked failed.
@@ -139,7 +138,7 @@ namespace GALRITIX.Attachments
                         {
                             // Rewinds because the stream may have been read before it was queued.
                             attachment.attachmentStream.Position = 0;
-                            SendStream(isPermanent);
+                            SendStream(attachment.isPermanent);
                         }
                         else
                         {
@@ -152,7 +151,7 @@ namespace GALRITIX.Attachments
                         // the end marker is sent only when every chunk went out.
                         if (attachment.State == AttachmentState.Sending)
                         {
-                            if (SendStreamEnd(attachment.attachment_id, isPermanent))
+                            if (SendStreamEnd(attachment.attachment_id, attachment.isPermanent))
                             {
                                 attachment.State = AttachmentState.Complete;
                             }
