@@ -72,15 +72,19 @@ namespace GALRITIX.Attachments
                 attachmentQueue.Enqueue(item);
             }
 
-            // Cleared before pulsing so a loop that has parked itself resumes instead of exiting.
-            isStopped = false;
-            if (queueProcessIsRunning == false)
+            // The loop checks the queue, parks and ends under this lock too, so it either sees the
+            // new item, is already waiting for this pulse, or has cleared its running flag.
+            lock (qMonitor)
             {
-                Task.Run(() => queueProcess());
-            }
-            else
-            {
-                lock (qMonitor)
+                // Cleared before pulsing so a loop that has parked itself resumes instead of exiting.
+                isStopped = false;
+                if (queueProcessIsRunning == false)
+                {
+                    // Set before the task runs, so a second call cannot start a second loop.
+                    queueProcessIsRunning = true;
+                    Task.Run(() => queueProcess());
+                }
+                else
                 {
                     Monitor.Pulse(qMonitor);
                 }
@@ -103,18 +107,19 @@ namespace GALRITIX.Attachments
 
         private void queueProcess()
         {
-            // The flag is set only once the task runs, so two calls in quick succession can each
-            // start a loop.
-            queueProcessIsRunning = true;
-            while (!isStopped)
+            while (true)
             {
                 try
                 {
-                    // Dequeue only happens after login; until then the queue keeps the item and
-                    // the next branch triggers a connect.
-                    if (attachmentQueue.Count > 0 && isLoggedIn == true)
+                    // Dequeue only happens after login, under the lock PrepareAttachment enqueues
+                    // under; until then the queue keeps the item and the next branch triggers a
+                    // connect.
+                    lock (attachmentQueue)
                     {
-                        attachment = attachmentQueue.Dequeue();
+                        if (attachmentQueue.Count > 0 && isLoggedIn == true)
+                        {
+                            attachment = attachmentQueue.Dequeue();
+                        }
                     }
 
                     if (attachmentQueue.Count > 0 && isLoggedIn == false)
@@ -183,13 +188,20 @@ namespace GALRITIX.Attachments
                 }
 
                 // When the queue empties, the loop marks itself stopped and blocks until
-                // PrepareAttachment or Stop pulses it.
-                if (attachmentQueue.Count == 0) //done transmitting
+                // PrepareAttachment or Stop pulses it. Checking and ending under the lock they
+                // pulse under loses no pulse, and once stopped the next PrepareAttachment starts
+                // a new loop.
+                lock (qMonitor)
                 {
-                    isStopped = true;
-                    lock (qMonitor)
+                    if (attachmentQueue.Count == 0) //done transmitting
                     {
+                        isStopped = true;
                         Monitor.Wait(qMonitor);
+                    }
+                    if (isStopped)
+                    {
+                        queueProcessIsRunning = false;
+                        return;
                     }
                 }
             }

@@ -50,6 +50,19 @@ public class AttachmentTests {
     }
 
     [Fact]
+    public void Pictures_QueuedTogetherAfterStopOrALateReply_AreAllSent() {
+        ImageFetcher fetcher = NewFetcher();
+        AttachmentItem first = fetcher.SendImage(new MemoryStream(new byte[1000]), "together1.jpg", true, "test picture");
+        AttachmentItem second = fetcher.SendImage(new MemoryStream(new byte[1000]), "together2.jpg", true, "test picture");
+        Assert.Equal(AttachmentState.Complete, Finished(first).State);
+        Assert.Equal(AttachmentState.Complete, Finished(second).State);
+        ClientAttachmentManager manager = Ui.Get<ClientAttachmentManager>(fetcher, "attachments");
+        manager.Stop();
+        Thread.Sleep(300);
+        Send(fetcher, new byte[1000], "afterstop.jpg");
+    }
+
+    [Fact]
     public void TitlePicture_SetInTheZonesTab_IsUploadedShownAndWritten() {
         string path = Path.Combine(Path.GetTempPath(), "zones_test_title.jpg");
         using (Bitmap bitmap = new Bitmap(40, 30))
@@ -115,13 +128,18 @@ public class AttachmentTests {
 
     // Sends a picture and waits until its upload is complete.
     private static AttachmentItem Send(ImageFetcher fetcher, byte[] picture, string name) {
-        AttachmentItem item = fetcher.SendImage(new MemoryStream(picture), name, true, "test picture");
-        for (int i = 0; i < 300 && item.State != AttachmentState.Complete && item.State != AttachmentState.Failed; i++)
-            Thread.Sleep(50);
+        AttachmentItem item = Finished(fetcher.SendImage(new MemoryStream(picture), name, true, "test picture"));
         Assert.Equal(AttachmentState.Complete, item.State);
         // The upload loop parks itself once its queue is empty; the next picture is queued after
         // that, as a user's next one is.
         Thread.Sleep(300);
+        return item;
+    }
+
+    // Waits up to 15 seconds for an upload to complete or fail.
+    private static AttachmentItem Finished(AttachmentItem item) {
+        for (int i = 0; i < 300 && item.State != AttachmentState.Complete && item.State != AttachmentState.Failed; i++)
+            Thread.Sleep(50);
         return item;
     }
 }
