@@ -221,11 +221,12 @@ namespace GALRITIX.Attachments
                 try
                 {
                     attachment.State = AttachmentState.Requesting;
+                    // Cleared so that a reply which came after an earlier request timed out
+                    // does not end this wait.
+                    requestReset.Reset();
                     client.SendObject(request);
                     attachment.OnStatusChanged();
 
-                    // A reply for another file name still sets the event, which ends this wait
-                    // early with the state left at Requesting.
                     if(!requestReset.WaitOne(requestTimeoutMs))
                     {
                         attachment.State = AttachmentState.Failed;
@@ -315,10 +316,10 @@ namespace GALRITIX.Attachments
                     attachment.FailReason = FailReason;
                 }
                 attachment.OnStatusChanged();
+                // Set for a success or a failure so a waiting request never runs the full timeout
+                // for a reply that did arrive; a reply for another file name leaves it waiting.
+                requestReset.Set();
             }
-            // Set in every case so a waiting request never runs the full timeout for a reply that
-            // did arrive.
-            requestReset.Set();
         }
 
         private void Client_OnDisconnect(TurboVUi_Gateway_Client client, bool trialExpired)

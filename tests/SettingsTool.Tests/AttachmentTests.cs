@@ -60,6 +60,9 @@ public class AttachmentTests {
         manager.Stop();
         Thread.Sleep(300);
         Send(fetcher, new byte[1000], "afterstop.jpg");
+        // A reply that comes late, for an earlier request, leaves the next request waiting for its own.
+        Ui.Call(manager, "Client_OnRequestToSendAttachmentReply", new AttachmentID(1, "late.jpg"), true, null);
+        Send(fetcher, new byte[1000], "afterlate.jpg");
     }
 
     [Fact]
