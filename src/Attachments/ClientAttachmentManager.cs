@@ -172,9 +172,16 @@ namespace GALRITIX.Attachments
                         attachment = null;
                     }
                 }
-                catch
+                catch (Exception e)
                 {
-
+                    // An exception in the pipeline, such as rewinding a non-seekable stream, fails
+                    // an item still in progress and tells its owner.
+                    if (attachment != null && attachment.State != AttachmentState.Complete && attachment.State != AttachmentState.Failed)
+                    {
+                        attachment.State = AttachmentState.Failed;
+                        attachment.FailReason = e.Message;
+                        attachment.OnStatusChanged();
+                    }
                 }
                 finally
                 {
@@ -406,10 +413,15 @@ namespace GALRITIX.Attachments
                     attachment.OnStatusChanged();
                     Thread.Sleep(5);
                 }
-                catch
+                catch (Exception e)
                 {
-                    // An exception here, such as a read from a stream cancellation disposed, ends
-                    // streaming with the state unchanged.
+                    // An exception here, such as a failed read, ends streaming as failed, so no
+                    // end marker is sent; a cancellation keeps its own reason.
+                    if (attachment.State == AttachmentState.Sending)
+                    {
+                        attachment.State = AttachmentState.Failed;
+                        attachment.FailReason = e.Message;
+                    }
                     break;
                 }
             }

@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
+using System.IO.Compression;
 using System.Linq;
 using System.Net;
 using System.Threading;
@@ -63,6 +64,17 @@ public class AttachmentTests {
         // A reply that comes late, for an earlier request, leaves the next request waiting for its own.
         Ui.Call(manager, "Client_OnRequestToSendAttachmentReply", new AttachmentID(1, "late.jpg"), true, null);
         Send(fetcher, new byte[1000], "afterlate.jpg");
+    }
+
+    [Fact]
+    public void Pictures_WhoseStreamFails_AreReportedFailed() {
+        ImageFetcher fetcher = NewFetcher();
+        AttachmentItem broken = fetcher.SendImage(new FailingStream(new byte[70000]), "broken.jpg", true, "test picture");
+        Assert.Equal(AttachmentState.Failed, Finished(broken).State);
+        fetcher.CheckDoInit();
+        AttachmentItem unseekable = Ui.Get<ClientAttachmentManager>(fetcher, "attachments").PrepareAttachment(
+            new GZipStream(new MemoryStream(), CompressionMode.Decompress), "unseekable.jpg", 1000, 0, 0, "test picture", true);
+        Assert.Equal(AttachmentState.Failed, Finished(unseekable).State);
     }
 
     [Fact]
@@ -144,5 +156,12 @@ public class AttachmentTests {
         for (int i = 0; i < 300 && item.State != AttachmentState.Complete && item.State != AttachmentState.Failed; i++)
             Thread.Sleep(50);
         return item;
+    }
+
+    // A picture whose second read fails, as a file on a failing disk does.
+    private class FailingStream : MemoryStream {
+        private int reads;
+        public FailingStream(byte[] data) : base(data) { }
+        public override int Read(byte[] buffer, int offset, int count) => ++reads > 1 ? throw new IOException("read error") : base.Read(buffer, offset, count);
     }
 }
