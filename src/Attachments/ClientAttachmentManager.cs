@@ -363,6 +363,9 @@ namespace GALRITIX.Attachments
         public void Dispose()
         {
             UnregisterEvents();
+            Stop();
+            client.Dispose();
+            requestReset.Dispose();
         }
 
         private void SendStream(bool isPermanent)
