@@ -108,11 +108,9 @@ namespace GALRITIX.Attachments
 
             lock (lockObject)
             {
-                // The counter is static but guarded by a per-instance lock, so indices stay unique
-                // across instances only while a single instance is handing them out.
-                nextImageRetrieveIndex++;
-
-                imageRetrieveIndex = nextImageRetrieveIndex;
+                // The counter is static and shared by all instances, so it is raised atomically
+                // rather than under this per-instance lock.
+                imageRetrieveIndex = System.Threading.Interlocked.Increment(ref nextImageRetrieveIndex);
 
                 // An id is requested only when it has a positive number or a non-empty filename;
                 // otherwise -1 is returned and no event fires.
@@ -187,10 +185,9 @@ namespace GALRITIX.Attachments
 
             DateTime startTime = DateTime.Now;
 
-            // These handlers are attached on each call and never removed, so every earlier
-            // download keeps receiving events on the shared manager; the imageComplete and id
-            // checks stop them from adding data.
-            attachments.OnAttachmentStreamNewData += delegate (ClientAttachmentManager sender, AttachmentID aid, byte[] data, ushort pNum)
+            // These handlers are attached on each call and removed when it ends, so no earlier
+            // download keeps receiving events on the shared manager.
+            OnAttachmentStreamNewDataDel onData = delegate (ClientAttachmentManager sender, AttachmentID aid, byte[] data, ushort pNum)
             {
                 if (!imageComplete && aid == attachment_id)
                 {
@@ -223,7 +220,7 @@ namespace GALRITIX.Attachments
                     }
                 }
             };
-            attachments.OnAttachmentStreamEnd += delegate (ClientAttachmentManager sender, AttachmentID aid)
+            OnAttachmentStreamEndDel onEnd = delegate (ClientAttachmentManager sender, AttachmentID aid)
             {
                 if (aid == attachment_id)
                 {
@@ -231,6 +228,8 @@ namespace GALRITIX.Attachments
                     imageComplete = true;
                 }
             };
+            attachments.OnAttachmentStreamNewData += onData;
+            attachments.OnAttachmentStreamEnd += onEnd;
 
             bool status = attachments.SendHistoryAttachmentRequest(attachment_id, true, AttachmentResizing.NO_RESIZE, 150, 0, isPermanent);
 
@@ -270,6 +269,8 @@ namespace GALRITIX.Attachments
                 }
             }
 
+            attachments.OnAttachmentStreamNewData -= onData;
+            attachments.OnAttachmentStreamEnd -= onEnd;
 
             byte[] imageBytes = new byte[0];
             lock (results)

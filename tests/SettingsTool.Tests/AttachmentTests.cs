@@ -46,6 +46,8 @@ public class AttachmentTests {
         Assert.Equal(index, fetched.imageRetrieveIndex);
         Assert.Equal(picture, fetched.imageBytes);
         Assert.True(gateway.Printed("attachment " + item.attachment_id + " stored (70000 bytes)"));
+        // The fetch leaves no handler behind on the manager that every fetch shares.
+        Assert.Null(Ui.Get<Delegate>(Ui.Get<ClientAttachmentManager>(fetcher, "attachments"), "OnAttachmentStreamNewData"));
         // An empty id asks the gateway for nothing.
         Assert.Equal(-1, fetcher.GetImage(new AttachmentID(), true, 5000));
     }
