@@ -241,6 +241,7 @@ namespace GALRITIX.Attachments
             MemoryStream attachmentStream = new MemoryStream();
             // The picked file is always re-encoded as JPEG before sending.
             imgBmp.Save(attachmentStream, ImageFormat.Jpeg);
+            imgBmp.Dispose();
             if (imageFetcher != null)
             {
                 attachmentItem = imageFetcher.SendImage(attachmentStream, uniqueFilename, isPermanent, description);
@@ -297,10 +298,13 @@ namespace GALRITIX.Attachments
                 try
                 {
                     using (MemoryStream imgStream = new MemoryStream(imageBytes))
+                    using (Image decoded = Image.FromStream(imgStream))
                     {
                         // Decoding is tried first, and a decode failure falls through to
-                        // hideImage. Only a decodable image enables Save.
-                        Image img = Image.FromStream(imgStream);
+                        // hideImage. Only a decodable image enables Save. The picture shown is a
+                        // copy, as an image read from a stream needs it open for as long as it is
+                        // painted.
+                        Image img = new Bitmap(decoded);
 
                         SetImageBitmapVisibility(img, true);
                         SetSetImageButtonProperties(true, true, "Change Image");
@@ -422,7 +426,8 @@ namespace GALRITIX.Attachments
             SetRemoveImageButtonProperties(false, false, "Remove Image");
             SetSaveImageButtonProperties(false, false, "Save Image");
             // The ID is cleared last, after the buttons are reset. Only this panel's state changes
-            // here.
+            // here; a fetch still pending no longer matches its request index.
+            imageRetrieveIndex = -1;
             _attachmentId = new AttachmentID();
         }
 
@@ -478,6 +483,7 @@ namespace GALRITIX.Attachments
                         MessageBox.Show(ex.Message, "TeleVitalsTrends");
                     }
                 }
+                dlg.Dispose();
             }
         }
 
