@@ -45,7 +45,7 @@ public class AttachmentTests {
         Assert.True(done.WaitOne(15000));
         Assert.Equal(index, fetched.imageRetrieveIndex);
         Assert.Equal(picture, fetched.imageBytes);
-        Assert.True(gateway.Printed("attachment " + item.attachment_id + " stored (70000 bytes)"));
+        Assert.True(SpinWait.SpinUntil(() => gateway.Printed("attachment " + item.attachment_id + " stored (70000 bytes)"), 10000));
         // The fetch leaves no handler behind on the manager that every fetch shares.
         Assert.Null(Ui.Get<Delegate>(Ui.Get<ClientAttachmentManager>(fetcher, "attachments"), "OnAttachmentStreamNewData"));
         // An empty id asks the gateway for nothing.
@@ -97,7 +97,7 @@ public class AttachmentTests {
             Assert.True(save.Enabled, "the uploaded picture is fetched back and shown");
             AttachmentID id = ((GALRITIXSetSettings)Ui.Call(form, "GetGALRITIXSettingsFromForm")).EnhancedUIAttachmentId;
             Assert.StartsWith("zones_test_title_", id.filename);
-            Assert.True(gateway.Printed("attachment " + id + " stored"));
+            Assert.True(SpinWait.SpinUntil(() => gateway.Printed("attachment " + id + " stored"), 10000));
         }
     }
 
