@@ -1,6 +1,6 @@
 // Stand-in for the maker's "AsyncSocket" library (not available): a TCP client that sends one
-// object and waits for the reply, and a UDP socket that receives on a port and broadcasts on
-// loopback only (127.255.255.255, never a real network). ObjectFrame is the wire format of every
+// object and waits for the reply, and a UDP socket that receives on a port, broadcasts on
+// loopback only (127.255.255.255, never a real network) and sends to one address. ObjectFrame is the wire format of every
 // TCP message: a 4-byte little-endian length, then CompactSerializer's bytes.
 using System;
 using System.IO;
