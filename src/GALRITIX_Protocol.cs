@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Net;
 using System.Reflection;
-using System.Runtime.CompilerServices;
 using System.Text;
 using System.Threading;
 using GALRITIX;
@@ -33,23 +32,19 @@ namespace GALRITIX
 
         public string Lastip
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get { return lastIp; }
         }
 
         public string Lastmac
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get { return lastMac; }
         }
 
         public string Lastpassword
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get { return lastPass; }
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public void ResetLastPass()
         {
             lastIp = "";
@@ -57,7 +52,6 @@ namespace GALRITIX
             lastPass = "";
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public GALRITIX_Protocol(bool createBroadcastListener = true)
         {
             probeResponses = new List<GALRITIXProbeResponse>();
@@ -83,14 +77,12 @@ namespace GALRITIX
             }
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         void udpRecv_OnReceiveData(UDPAsyncSocket asyncSocket, byte[] data, IPEndPoint remoteEndPoint, System.Net.IPAddress interfaceIP)
         {
             // we've got a response - signal so we can exit the wait
             TryParseData(data);
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public void Close()
         {
             if ( tcpClient != null)
@@ -103,7 +95,6 @@ namespace GALRITIX
             }
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public GALRITIXProbeResponse[] GetAllProbeResponses()
         {
             lock (typeof(GALRITIX_Protocol))
@@ -124,7 +115,6 @@ namespace GALRITIX
             }
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public GALRITIXGetSettingsResponse GetSettings(string ip, string mac, bool refreshLicenseStatus)
         {
             LoginPasswordForm password = new LoginPasswordForm();
@@ -140,7 +130,6 @@ namespace GALRITIX
             return GetSettings(ip, mac, password.Password, refreshLicenseStatus);
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public void Identify(string ip, ushort port, string mac)
         {
             LoginPasswordForm passwordForm = new LoginPasswordForm();
@@ -158,7 +147,6 @@ namespace GALRITIX
             client.Disconnect();
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public GALRITIXGetSettingsResponse GetSettings(string ip, string mac, string pass, bool refreshLicenseStatus)
         {
             // save in case we need it later to restart or start file server
@@ -170,27 +158,23 @@ namespace GALRITIX
             return response;
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public GALRITIXSetSettingsResponse SetSettings(string ip, string mac, string pass, GALRITIXSetSettings request)
         {
             return SendGalritixMessage<GALRITIXSetSettingsResponse>(ip, mac, pass, request, TimeSpan.FromSeconds(5), false);
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public bool ResetGateway(string ip, string mac, string pass)
         {
             GALRITIXSetSettingsResponse response = SendGalritixMessage<GALRITIXSetSettingsResponse>(ip, mac, pass, new GALRITIXRestartGatewayRequest(), TimeSpan.FromSeconds(2), false);
             return (response != null && response.error == GALRITIX_ERROR.GALRITIX_ERROR_NONE);
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public bool StartSambaRequest(string ip, string mac, string pass)
         {
             GALRITIXSetSettingsResponse response = SendGalritixMessage<GALRITIXSetSettingsResponse>(ip, mac, pass, new GALRITIXStartSambaRequest(), TimeSpan.FromSeconds(2), false);
             return (response != null && response.error == GALRITIX_ERROR.GALRITIX_ERROR_NONE);
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         public bool StartFileWebServerRequest(string ip, string mac, string pass, int versionNumber)
         {
             GALRITIXStartFileWebServerRequest request = new GALRITIXStartFileWebServerRequest();
@@ -200,7 +184,6 @@ namespace GALRITIX
             return (response != null && response.error == GALRITIX_ERROR.GALRITIX_ERROR_NONE);
         }
         
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private T SendGalritixMessage<T>(string ip, string mac, string pass, object message, TimeSpan waitTimeout, bool refreshLicenseStatus)
         {
             SetField(message, "CTIProtocolVersion", 0);
@@ -247,7 +230,6 @@ namespace GALRITIX
             return default(T);
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void SetField(object obj, string field, object val)
         {
             FieldInfo f = obj.GetType().GetField(field);
@@ -255,7 +237,6 @@ namespace GALRITIX
             f.SetValue(obj, o);
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private bool SendUdpBroadcast(object obj, string ip = null)
         {
             if (udpRecv != null)
@@ -282,7 +263,6 @@ namespace GALRITIX
             return false;
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void TryParseData(byte[] data)
         {
             if (data == null || data.Length <= sizeof(UInt32))
@@ -321,7 +301,6 @@ namespace GALRITIX
             }
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void AddProbeResponse(GALRITIXProbeResponse resp) 
         {
             lock (typeof(GALRITIX_Protocol ))

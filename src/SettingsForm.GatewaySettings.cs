@@ -2,7 +2,6 @@ using Shared;
 using System;
 using System.Linq;
 using System.Net.Http;
-using System.Runtime.CompilerServices;
 using System.Runtime.ExceptionServices;
 using System.Windows.Forms;
 using Timer = System.Threading.Timer;
@@ -15,7 +14,6 @@ namespace GALRITIX
 
         private bool UseFrameSizeFeature
         {
-            [MethodImpl(MethodImplOptions.NoInlining)]
             get
             {
                 bool result = false;
@@ -29,7 +27,6 @@ namespace GALRITIX
             }
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void DisplayGALRITIXSettings(GALRITIXGetSettingsResponse resp, ImageFetcher imageFetcher)
         {
             EnhancedUIAvailable = resp.EnhancedUIAvailable;
@@ -672,7 +669,6 @@ namespace GALRITIX
             grpLegacyDevices.Visible = false;
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void SettingsForm_Shown(object sender, EventArgs e)
         {
             // Validation runs once the form is first shown, so controls already filled from the
@@ -680,7 +676,6 @@ namespace GALRITIX
             controls_Validating();
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private GALRITIXSetSettings GetGALRITIXSettingsFromForm()
         {
             GALRITIXSetSettings iss = new GALRITIXSetSettings();
@@ -836,7 +831,6 @@ namespace GALRITIX
             return iss;
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining)]
         private void writeToGatewayToolStripMenuItem_Click(object sender, EventArgs e)
         {
             // The settings are written before any restart is offered. The restart prompt depends

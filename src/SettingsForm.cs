@@ -1,7 +1,6 @@
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Drawing;
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 using GALRITIX.Attachments;
 using GALRITIX.Nexedge;
@@ -43,7 +42,7 @@ namespace GALRITIX
 
     private bool HasAdminWebLogging
     {
-      [MethodImpl(MethodImplOptions.NoInlining)] get
+      get
       {
         // Compares the gateway version piece by piece, so only 8.3.15 and later pass. For example,
         // 8.3.14 gives false, while 8.3.15, 8.4.0 and 9.0.0 give true. While the version fields
@@ -52,7 +51,6 @@ namespace GALRITIX
       }
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     public SettingsForm()
     {
       targetIp = "";
@@ -111,7 +109,6 @@ namespace GALRITIX
       rtpCboFrameSize.Items.Add(new RTPFrameSize(0, "20 ms (forced)"));
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     public SettingsForm(string sourceIP, GALRITIXGetSettingsResponse resp, ImageFetcher imageFetcher)
       : this()
     {
@@ -140,14 +137,12 @@ namespace GALRITIX
       warningProvider.Icon = warningIcon;
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void AddControlDesc(Control ctrl, string desc)
     {
       descriptionHash[ctrl] = desc;
       ctrl.MouseMove += new MouseEventHandler(control_MouseMove);
     }
 
-    [MethodImpl(MethodImplOptions.NoInlining)]
     private void DisplayError(string err)
     {
       toolStripStatusLabel1.Text = "Error: " + err;
