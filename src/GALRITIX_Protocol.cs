@@ -5,7 +5,6 @@ using System.Net;
 using System.Reflection;
 using System.Text;
 using System.Threading;
-using GALRITIX;
 using TurboVUi;
 using AsyncSocket;
 using CustomSerializer;
@@ -66,7 +65,7 @@ namespace GALRITIX
             {
                 try
                 {
-					udpRecv = new AllAdapterBroadcastSocket((int)GALRITIX_Global.GALRITIXPortRx);
+					udpRecv = new AllAdapterBroadcastSocket(GALRITIX_Global.GALRITIXPortRx);
                     udpRecv.OnReceiveData += udpRecv_OnReceiveData;
                 } 
                 catch (Exception ex)
@@ -154,8 +153,7 @@ namespace GALRITIX
             lastMac = mac;
             lastPass = pass;
 
-            GALRITIXGetSettingsResponse response = SendGalritixMessage<GALRITIXGetSettingsResponse>(ip, mac, pass, new GALRITIXGetSettings(), TimeSpan.FromSeconds(5), refreshLicenseStatus);
-            return response;
+            return SendGalritixMessage<GALRITIXGetSettingsResponse>(ip, mac, pass, new GALRITIXGetSettings(), TimeSpan.FromSeconds(5), refreshLicenseStatus);
         }
         
         public GALRITIXSetSettingsResponse SetSettings(string ip, string mac, string pass, GALRITIXSetSettings request)
@@ -195,7 +193,7 @@ namespace GALRITIX
                 SetField(message, "RefreshLicenseStatus", true);
 
             // try TCP first
-            tcpClient.ConnectAsync(new IPEndPoint(IPAddress.Parse(ip), (int)GALRITIX_Global.GALRITIXPortTx), TimeSpan.FromSeconds(1));
+            tcpClient.ConnectAsync(new IPEndPoint(IPAddress.Parse(ip), GALRITIX_Global.GALRITIXPortTx), TimeSpan.FromSeconds(1));
             Thread.Sleep(1000);
             if (tcpClient.IsConnected())
             {
@@ -252,9 +250,9 @@ namespace GALRITIX
                 {
                     // A message carrying the password goes to its gateway's address alone, never to the whole network.
                     if (ip == null)
-                        udpRecv.SendBroadcast(bytes.ToArray(), (int) GALRITIX_Global.GALRITIXPortTx);
+                        udpRecv.SendBroadcast(bytes.ToArray(), GALRITIX_Global.GALRITIXPortTx);
                     else
-                        udpRecv.SendTo(bytes.ToArray(), new IPEndPoint(IPAddress.Parse(ip), (int) GALRITIX_Global.GALRITIXPortTx));
+                        udpRecv.SendTo(bytes.ToArray(), new IPEndPoint(IPAddress.Parse(ip), GALRITIX_Global.GALRITIXPortTx));
                     return true;
                 } 
                 catch

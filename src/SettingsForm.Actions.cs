@@ -403,8 +403,7 @@ namespace GALRITIX
                 // currently displayed.
                 if (export.RadioType != this.lastDisplayedSettings.RadioType)
                 {
-                    string message = String.Format(Generated.GALRITIX.SettingsForm.Cannot_import_because_radio_types_are_different__);
-                    MessageBox.Show(this, message);
+                    MessageBox.Show(this, Generated.GALRITIX.SettingsForm.Cannot_import_because_radio_types_are_different__);
                     return;
                 }
                 ImportForm importform = new ImportForm(export, this.lastDisplayedSettings, this.EnhancedUIAvailable, this.EnhancedUILicensed);
@@ -552,7 +551,7 @@ namespace GALRITIX
                 if (dlg.ShowDialog() == DialogResult.OK)
                 {
                     string filename = dlg.FileName;
-                    TurboVUiEndPoint endPoint = new TurboVUiEndPoint(System.Net.IPAddress.Parse(this.lastDisplayedSettings.NetworkInfo.IpAddress), (int)this.lastDisplayedSettings.ServerPort);
+                    TurboVUiEndPoint endPoint = new TurboVUiEndPoint(System.Net.IPAddress.Parse(this.lastDisplayedSettings.NetworkInfo.IpAddress), this.lastDisplayedSettings.ServerPort);
                     // The using block disposes the client after the upgrade dialog closes, or
                     // after the failure message.
                     using (TurboVUi_Gateway_Client client = new TurboVUi_Gateway_Client(LICENSE_TYPE.ALPHA_B, endPoint, ICUCONSTANTS.TURBOUISERVER_USERNAME, password, null, new NullAudio(),null))

@@ -273,8 +273,7 @@ namespace GALRITIX.Attachments
 
             string ext = Path.GetExtension(filename);
 
-            string uniqueFilename = String.Format("{0}_{1}{2}",name,uniqueString,ext);
-            return uniqueFilename;
+            return String.Format("{0}_{1}{2}",name,uniqueString,ext);
         }
 
         private void AttachmentItem_AttachmentItemStatusChanged(AttachmentItem attachmentItem)

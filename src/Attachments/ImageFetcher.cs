@@ -86,10 +86,7 @@ namespace GALRITIX.Attachments
             CheckDoInit();
 
             // Length requires a seekable stream.
-            long fileLength = mediaStream.Length;
-            AttachmentItem a = attachments.PrepareAttachment(mediaStream, fileName, fileLength, lat, lon, description, isPermanent);
-
-            return a;
+            return attachments.PrepareAttachment(mediaStream, fileName, mediaStream.Length, lat, lon, description, isPermanent);
         }
 
 

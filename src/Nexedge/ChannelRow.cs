@@ -61,7 +61,7 @@ internal class ChannelRow : DataGridViewRow {
     /// </summary>
     public void OnCellChange(DataGridViewCell cell) {
         if (hasLoaded) {
-            var hasName = !string.IsNullOrEmpty(((string)nameCell.Value));
+            var hasName = !string.IsNullOrEmpty((string)nameCell.Value);
             var isDigital = (string)channelTypeCell.Value == "Type II (Digital)";
             channelTypeCell.Visible = hasName;
             systemModeCell.Visible = hasName;

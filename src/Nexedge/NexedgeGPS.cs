@@ -27,9 +27,9 @@ namespace GALRITIX.Nexedge
 
         public int GPSPollInterval
         {
-            get { return (int)(spnMinPollRate.Value); }
+            get { return (int)spnMinPollRate.Value; }
             // Values outside 1 to 3600 make NumericUpDown throw.
-            set { spnMinPollRate.Value = (decimal)(value); }
+            set { spnMinPollRate.Value = value; }
         }
     }
 }

@@ -1,4 +1,3 @@
-using System.Runtime.CompilerServices;
 using System.CodeDom.Compiler;
 using System.Configuration;
 
@@ -17,6 +16,6 @@ internal sealed class Settings : ApplicationSettingsBase {
     }
 
     static Settings() {
-        defaultInstance = (Settings)Synchronized((SettingsBase)new Settings());
+        defaultInstance = (Settings)Synchronized(new Settings());
     }
 }
