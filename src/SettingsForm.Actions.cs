@@ -164,13 +164,13 @@ namespace GALRITIX
                 if (lastControlDescription != c)
                 {
                     lastControlDescription = c;
-                    this.label16.Text = descriptionHash[c];
+                    this.descriptionLabel.Text = descriptionHash[c];
                 }
             }
             else
             {
                 lastControlDescription = null;
-                this.label16.Text = "";
+                this.descriptionLabel.Text = "";
             }
         }
 
@@ -185,7 +185,7 @@ namespace GALRITIX
             panel1_MouseMove(c, new MouseEventArgs(e.Button, e.Clicks, e.X + c.Left, e.Y + c.Top, e.Delta));
         }
 
-        private void checkBox1_CheckedChanged(object sender, EventArgs e)
+        private void dhcpCheckBox_CheckedChanged(object sender, EventArgs e)
         {
             // With DHCP on, the gateway gets its addressing automatically, so the static address
             // fields are greyed out. Their errors are cleared in controls_Validating.
@@ -215,17 +215,17 @@ namespace GALRITIX
             // Blinking is turned off because validation also runs on a timer. Otherwise the icons
             // would restart their blink on every tick.
             this.errorProvider1.BlinkStyle = ErrorBlinkStyle.NeverBlink;
-            if (this.textBox1.Text.Trim() == "")
+            if (this.nameTxt.Text.Trim() == "")
             {
-                errorProvider1.SetError(this.textBox1, Generated.GALRITIX.SettingsForm.Please_enter_a_name_for_this_device_);
+                errorProvider1.SetError(this.nameTxt, Generated.GALRITIX.SettingsForm.Please_enter_a_name_for_this_device_);
             }
             else
             {
-                errorProvider1.SetError(this.textBox1, "");
+                errorProvider1.SetError(this.nameTxt, "");
             }
-            // The NTP address is required only when radioButton1, NTP mode, is selected. Manual
+            // The NTP address is required only when ntpRadioButton (NTP mode) is selected. Manual
             // date and time mode needs no server.
-            if (radioButton1.Checked && String.IsNullOrEmpty(this.ntpTextBox.Text.Trim()))
+            if (ntpRadioButton.Checked && String.IsNullOrEmpty(this.ntpTextBox.Text.Trim()))
             {
                 errorProvider1.SetError(this.ntpTextBox, Generated.GALRITIX.SettingsForm.Please_enter_a_NTP_server_address_);
             }
@@ -306,11 +306,11 @@ namespace GALRITIX
         }
 
 
-        private void radioButton2_CheckedChanged(object sender, EventArgs e)
+        private void setClockRadioButton_CheckedChanged(object sender, EventArgs e)
         {
-            this.ntpTextBox.Enabled = this.radioButton1.Checked;
-            this.datePicker.Enabled = !this.radioButton1.Checked;
-            this.timePicker.Enabled = !this.radioButton1.Checked;
+            this.ntpTextBox.Enabled = this.ntpRadioButton.Checked;
+            this.datePicker.Enabled = !this.ntpRadioButton.Checked;
+            this.timePicker.Enabled = !this.ntpRadioButton.Checked;
         }
 
         private void linkLabel1_LinkClicked(object sender, LinkLabelLinkClickedEventArgs e)
@@ -524,7 +524,7 @@ namespace GALRITIX
                 port = ":" + ICUCONSTANTS.TURBOUI_SERVER_ADMIN_PORT;
                 defaultPortIndex = 2; 
             }
-            string defaultLogURL = string.Format(Generated.GALRITIX.SettingsForm.____, this.targetIp, port, Generated.GALRITIX.SettingsForm.logapi____audiofile_);
+            string defaultLogURL = string.Format(Generated.GALRITIX.SettingsForm.LogUrlFormat, this.targetIp, port, Generated.GALRITIX.SettingsForm.LogFolderPath);
             
             ShowLogsForm logForm = new ShowLogsForm(this.targetIp, this.targetMac, password, defaultLogURL, defaultPortIndex);
             logForm.ShowDialog(this);  

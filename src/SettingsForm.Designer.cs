@@ -60,14 +60,14 @@ namespace GALRITIX
             tableLayoutPanel4 = new System.Windows.Forms.TableLayoutPanel();
             label17 = new System.Windows.Forms.Label();
             versLabel = new System.Windows.Forms.Label();
-            radioButton2 = new System.Windows.Forms.RadioButton();
-            radioButton1 = new System.Windows.Forms.RadioButton();
+            setClockRadioButton = new System.Windows.Forms.RadioButton();
+            ntpRadioButton = new System.Windows.Forms.RadioButton();
             panel2 = new System.Windows.Forms.Panel();
             timePicker = new System.Windows.Forms.DateTimePicker();
             datePicker = new System.Windows.Forms.DateTimePicker();
             ntpTextBox = new System.Windows.Forms.TextBox();
             label2 = new System.Windows.Forms.Label();
-            textBox1 = new System.Windows.Forms.TextBox();
+            nameTxt = new System.Windows.Forms.TextBox();
             label33 = new System.Windows.Forms.Label();
             radioTypeLbl = new System.Windows.Forms.Label();
             label34 = new System.Windows.Forms.Label();
@@ -159,15 +159,15 @@ namespace GALRITIX
             label8 = new System.Windows.Forms.Label();
             label9 = new System.Windows.Forms.Label();
             label7 = new System.Windows.Forms.Label();
-            numericUpDown1 = new System.Windows.Forms.NumericUpDown();
-            numericUpDown3 = new System.Windows.Forms.NumericUpDown();
+            caiGroupNetwork = new System.Windows.Forms.NumericUpDown();
+            tmsPort = new System.Windows.Forms.NumericUpDown();
             label6 = new System.Windows.Forms.Label();
-            numericUpDown4 = new System.Windows.Forms.NumericUpDown();
-            numericUpDown2 = new System.Windows.Forms.NumericUpDown();
+            arsPort = new System.Windows.Forms.NumericUpDown();
+            caiNetwork = new System.Windows.Forms.NumericUpDown();
             mototrboZoneChanTab = new System.Windows.Forms.TabPage();
             zoneChannelAliasesControl1 = new ZoneChannelAliasesControl();
             gpsTab = new System.Windows.Forms.TabPage();
-            linkLabel1 = new System.Windows.Forms.LinkLabel();
+            gpsHelpLink = new System.Windows.Forms.LinkLabel();
             GPSEnablePanel = new System.Windows.Forms.Panel();
             label14 = new System.Windows.Forms.Label();
             label22 = new System.Windows.Forms.Label();
@@ -232,7 +232,7 @@ namespace GALRITIX
             RTPTab = new System.Windows.Forms.TabPage();
             label32 = new System.Windows.Forms.Label();
             rtpGroup = new System.Windows.Forms.GroupBox();
-            label51 = new System.Windows.Forms.Label();
+            frameSizeLabel = new System.Windows.Forms.Label();
             rtpCboFrameSize = new System.Windows.Forms.ComboBox();
             rtpFormat = new System.Windows.Forms.ComboBox();
             label31 = new System.Windows.Forms.Label();
@@ -261,7 +261,7 @@ namespace GALRITIX
             restartGatewayToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
             openLogFolderToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
             openLogAudioAndArchiveFoldersToolStripMenuItem = new System.Windows.Forms.ToolStripMenuItem();
-            label16 = new Label();
+            descriptionLabel = new Label();
             errorProvider1 = new ErrorProviderEx(components);
             warningProvider = new ErrorProviderEx(components);
             statusStrip1.SuspendLayout();
@@ -293,10 +293,10 @@ namespace GALRITIX
             grpLegacyDevices.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)transmitTimeout).BeginInit();
             ((System.ComponentModel.ISupportInitialize)ARSRefreshRate).BeginInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown1).BeginInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown3).BeginInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown4).BeginInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown2).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)caiGroupNetwork).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)tmsPort).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)arsPort).BeginInit();
+            ((System.ComponentModel.ISupportInitialize)caiNetwork).BeginInit();
             mototrboZoneChanTab.SuspendLayout();
             gpsTab.SuspendLayout();
             GPSEnablePanel.SuspendLayout();
@@ -501,7 +501,7 @@ namespace GALRITIX
             // 
             // splitContainer1.Panel2
             // 
-            splitContainer1.Panel2.Controls.Add(label16);
+            splitContainer1.Panel2.Controls.Add(descriptionLabel);
             splitContainer1.Size = new System.Drawing.Size(1417, 633);
             splitContainer1.SplitterDistance = 585;
             splitContainer1.SplitterWidth = 5;
@@ -568,12 +568,12 @@ namespace GALRITIX
             tableLayoutPanel4.ColumnStyles.Add(new ColumnStyle(SizeType.Absolute, 293F));
             tableLayoutPanel4.Controls.Add(label17, 0, 0);
             tableLayoutPanel4.Controls.Add(versLabel, 1, 0);
-            tableLayoutPanel4.Controls.Add(radioButton2, 0, 6);
-            tableLayoutPanel4.Controls.Add(radioButton1, 0, 5);
+            tableLayoutPanel4.Controls.Add(setClockRadioButton, 0, 6);
+            tableLayoutPanel4.Controls.Add(ntpRadioButton, 0, 5);
             tableLayoutPanel4.Controls.Add(panel2, 1, 6);
             tableLayoutPanel4.Controls.Add(ntpTextBox, 1, 5);
             tableLayoutPanel4.Controls.Add(label2, 0, 4);
-            tableLayoutPanel4.Controls.Add(textBox1, 1, 4);
+            tableLayoutPanel4.Controls.Add(nameTxt, 1, 4);
             tableLayoutPanel4.Controls.Add(label33, 0, 2);
             tableLayoutPanel4.Controls.Add(radioTypeLbl, 1, 2);
             tableLayoutPanel4.Controls.Add(label34, 0, 3);
@@ -618,35 +618,35 @@ namespace GALRITIX
             versLabel.TabIndex = 5;
             versLabel.TextAlign = System.Drawing.ContentAlignment.MiddleCenter;
             // 
-            // radioButton2
+            // setClockRadioButton
             // 
-            radioButton2.Anchor = AnchorStyles.Right;
-            radioButton2.AutoSize = true;
-            radioButton2.FlatStyle = FlatStyle.System;
-            radioButton2.Location = new System.Drawing.Point(63, 276);
-            radioButton2.Margin = new Padding(4);
-            radioButton2.Name = "radioButton2";
-            radioButton2.Size = new System.Drawing.Size(152, 21);
-            radioButton2.TabIndex = 7;
-            radioButton2.Text = "Set Clock To Time:";
-            radioButton2.UseVisualStyleBackColor = true;
-            radioButton2.CheckedChanged += radioButton2_CheckedChanged;
+            setClockRadioButton.Anchor = AnchorStyles.Right;
+            setClockRadioButton.AutoSize = true;
+            setClockRadioButton.FlatStyle = FlatStyle.System;
+            setClockRadioButton.Location = new System.Drawing.Point(63, 276);
+            setClockRadioButton.Margin = new Padding(4);
+            setClockRadioButton.Name = "setClockRadioButton";
+            setClockRadioButton.Size = new System.Drawing.Size(152, 21);
+            setClockRadioButton.TabIndex = 7;
+            setClockRadioButton.Text = "Set Clock To Time:";
+            setClockRadioButton.UseVisualStyleBackColor = true;
+            setClockRadioButton.CheckedChanged += setClockRadioButton_CheckedChanged;
             // 
-            // radioButton1
+            // ntpRadioButton
             // 
-            radioButton1.Anchor = AnchorStyles.Right;
-            radioButton1.AutoSize = true;
-            radioButton1.Checked = true;
-            radioButton1.FlatStyle = FlatStyle.System;
-            radioButton1.Location = new System.Drawing.Point(92, 231);
-            radioButton1.Margin = new Padding(4);
-            radioButton1.Name = "radioButton1";
-            radioButton1.Size = new System.Drawing.Size(123, 21);
-            radioButton1.TabIndex = 5;
-            radioButton1.TabStop = true;
-            radioButton1.Text = "Use NTP Server:";
-            radioButton1.UseVisualStyleBackColor = true;
-            radioButton1.CheckedChanged += radioButton2_CheckedChanged;
+            ntpRadioButton.Anchor = AnchorStyles.Right;
+            ntpRadioButton.AutoSize = true;
+            ntpRadioButton.Checked = true;
+            ntpRadioButton.FlatStyle = FlatStyle.System;
+            ntpRadioButton.Location = new System.Drawing.Point(92, 231);
+            ntpRadioButton.Margin = new Padding(4);
+            ntpRadioButton.Name = "ntpRadioButton";
+            ntpRadioButton.Size = new System.Drawing.Size(123, 21);
+            ntpRadioButton.TabIndex = 5;
+            ntpRadioButton.TabStop = true;
+            ntpRadioButton.Text = "Use NTP Server:";
+            ntpRadioButton.UseVisualStyleBackColor = true;
+            ntpRadioButton.CheckedChanged += setClockRadioButton_CheckedChanged;
             // 
             // panel2
             // 
@@ -699,15 +699,15 @@ namespace GALRITIX
             label2.TabIndex = 5;
             label2.Text = "Gateway Name:";
             // 
-            // textBox1
+            // nameTxt
             // 
-            textBox1.Anchor = AnchorStyles.Left | AnchorStyles.Right;
-            textBox1.Location = new System.Drawing.Point(223, 187);
-            textBox1.Margin = new Padding(4);
-            textBox1.Name = "textBox1";
-            textBox1.Size = new System.Drawing.Size(316, 22);
-            textBox1.TabIndex = 1;
-            textBox1.Validating += controls_Validating;
+            nameTxt.Anchor = AnchorStyles.Left | AnchorStyles.Right;
+            nameTxt.Location = new System.Drawing.Point(223, 187);
+            nameTxt.Margin = new Padding(4);
+            nameTxt.Name = "nameTxt";
+            nameTxt.Size = new System.Drawing.Size(316, 22);
+            nameTxt.TabIndex = 1;
+            nameTxt.Validating += controls_Validating;
             // 
             // label33
             // 
@@ -1214,7 +1214,7 @@ namespace GALRITIX
             dhcpCheckBox.TabIndex = 1;
             dhcpCheckBox.Text = "Use DHCP";
             dhcpCheckBox.UseVisualStyleBackColor = true;
-            dhcpCheckBox.CheckedChanged += checkBox1_CheckedChanged;
+            dhcpCheckBox.CheckedChanged += dhcpCheckBox_CheckedChanged;
             dhcpCheckBox.Validating += controls_Validating;
             // 
             // dnsServerTxt
@@ -1617,11 +1617,11 @@ namespace GALRITIX
             mototrboRadioTab.Controls.Add(label8);
             mototrboRadioTab.Controls.Add(label9);
             mototrboRadioTab.Controls.Add(label7);
-            mototrboRadioTab.Controls.Add(numericUpDown1);
-            mototrboRadioTab.Controls.Add(numericUpDown3);
+            mototrboRadioTab.Controls.Add(caiGroupNetwork);
+            mototrboRadioTab.Controls.Add(tmsPort);
             mototrboRadioTab.Controls.Add(label6);
-            mototrboRadioTab.Controls.Add(numericUpDown4);
-            mototrboRadioTab.Controls.Add(numericUpDown2);
+            mototrboRadioTab.Controls.Add(arsPort);
+            mototrboRadioTab.Controls.Add(caiNetwork);
             mototrboRadioTab.Location = new System.Drawing.Point(4, 25);
             mototrboRadioTab.Margin = new Padding(4);
             mototrboRadioTab.Name = "mototrboRadioTab";
@@ -1906,31 +1906,31 @@ namespace GALRITIX
             label7.TabIndex = 9;
             label7.Text = "Control Port (RCP):";
             // 
-            // numericUpDown1
+            // caiGroupNetwork
             // 
-            numericUpDown1.Location = new System.Drawing.Point(234, 86);
-            numericUpDown1.Margin = new Padding(4);
-            numericUpDown1.Maximum = new decimal(new int[] { 239, 0, 0, 0 });
-            numericUpDown1.Minimum = new decimal(new int[] { 225, 0, 0, 0 });
-            numericUpDown1.Name = "numericUpDown1";
-            numericUpDown1.Size = new System.Drawing.Size(113, 22);
-            numericUpDown1.TabIndex = 2;
-            numericUpDown1.TextAlign = HorizontalAlignment.Center;
-            numericUpDown1.Value = new decimal(new int[] { 225, 0, 0, 0 });
-            numericUpDown1.Validating += controls_Validating;
+            caiGroupNetwork.Location = new System.Drawing.Point(234, 86);
+            caiGroupNetwork.Margin = new Padding(4);
+            caiGroupNetwork.Maximum = new decimal(new int[] { 239, 0, 0, 0 });
+            caiGroupNetwork.Minimum = new decimal(new int[] { 225, 0, 0, 0 });
+            caiGroupNetwork.Name = "caiGroupNetwork";
+            caiGroupNetwork.Size = new System.Drawing.Size(113, 22);
+            caiGroupNetwork.TabIndex = 2;
+            caiGroupNetwork.TextAlign = HorizontalAlignment.Center;
+            caiGroupNetwork.Value = new decimal(new int[] { 225, 0, 0, 0 });
+            caiGroupNetwork.Validating += controls_Validating;
             // 
-            // numericUpDown3
+            // tmsPort
             // 
-            numericUpDown3.Location = new System.Drawing.Point(234, 150);
-            numericUpDown3.Margin = new Padding(4);
-            numericUpDown3.Maximum = new decimal(new int[] { 65535, 0, 0, 0 });
-            numericUpDown3.Minimum = new decimal(new int[] { 1024, 0, 0, 0 });
-            numericUpDown3.Name = "numericUpDown3";
-            numericUpDown3.Size = new System.Drawing.Size(113, 22);
-            numericUpDown3.TabIndex = 4;
-            numericUpDown3.TextAlign = HorizontalAlignment.Center;
-            numericUpDown3.Value = new decimal(new int[] { 4007, 0, 0, 0 });
-            numericUpDown3.Validating += controls_Validating;
+            tmsPort.Location = new System.Drawing.Point(234, 150);
+            tmsPort.Margin = new Padding(4);
+            tmsPort.Maximum = new decimal(new int[] { 65535, 0, 0, 0 });
+            tmsPort.Minimum = new decimal(new int[] { 1024, 0, 0, 0 });
+            tmsPort.Name = "tmsPort";
+            tmsPort.Size = new System.Drawing.Size(113, 22);
+            tmsPort.TabIndex = 4;
+            tmsPort.TextAlign = HorizontalAlignment.Center;
+            tmsPort.Value = new decimal(new int[] { 4007, 0, 0, 0 });
+            tmsPort.Validating += controls_Validating;
             // 
             // label6
             // 
@@ -1943,31 +1943,31 @@ namespace GALRITIX
             label6.TabIndex = 10;
             label6.Text = "Radio Alias:";
             // 
-            // numericUpDown4
+            // arsPort
             // 
-            numericUpDown4.Location = new System.Drawing.Point(234, 118);
-            numericUpDown4.Margin = new Padding(4);
-            numericUpDown4.Maximum = new decimal(new int[] { 65535, 0, 0, 0 });
-            numericUpDown4.Minimum = new decimal(new int[] { 1024, 0, 0, 0 });
-            numericUpDown4.Name = "numericUpDown4";
-            numericUpDown4.Size = new System.Drawing.Size(113, 22);
-            numericUpDown4.TabIndex = 3;
-            numericUpDown4.TextAlign = HorizontalAlignment.Center;
-            numericUpDown4.Value = new decimal(new int[] { 4005, 0, 0, 0 });
-            numericUpDown4.Validating += controls_Validating;
+            arsPort.Location = new System.Drawing.Point(234, 118);
+            arsPort.Margin = new Padding(4);
+            arsPort.Maximum = new decimal(new int[] { 65535, 0, 0, 0 });
+            arsPort.Minimum = new decimal(new int[] { 1024, 0, 0, 0 });
+            arsPort.Name = "arsPort";
+            arsPort.Size = new System.Drawing.Size(113, 22);
+            arsPort.TabIndex = 3;
+            arsPort.TextAlign = HorizontalAlignment.Center;
+            arsPort.Value = new decimal(new int[] { 4005, 0, 0, 0 });
+            arsPort.Validating += controls_Validating;
             // 
-            // numericUpDown2
+            // caiNetwork
             // 
-            numericUpDown2.Location = new System.Drawing.Point(234, 54);
-            numericUpDown2.Margin = new Padding(4);
-            numericUpDown2.Maximum = new decimal(new int[] { 126, 0, 0, 0 });
-            numericUpDown2.Minimum = new decimal(new int[] { 1, 0, 0, 0 });
-            numericUpDown2.Name = "numericUpDown2";
-            numericUpDown2.Size = new System.Drawing.Size(113, 22);
-            numericUpDown2.TabIndex = 1;
-            numericUpDown2.TextAlign = HorizontalAlignment.Center;
-            numericUpDown2.Value = new decimal(new int[] { 12, 0, 0, 0 });
-            numericUpDown2.Validating += controls_Validating;
+            caiNetwork.Location = new System.Drawing.Point(234, 54);
+            caiNetwork.Margin = new Padding(4);
+            caiNetwork.Maximum = new decimal(new int[] { 126, 0, 0, 0 });
+            caiNetwork.Minimum = new decimal(new int[] { 1, 0, 0, 0 });
+            caiNetwork.Name = "caiNetwork";
+            caiNetwork.Size = new System.Drawing.Size(113, 22);
+            caiNetwork.TabIndex = 1;
+            caiNetwork.TextAlign = HorizontalAlignment.Center;
+            caiNetwork.Value = new decimal(new int[] { 12, 0, 0, 0 });
+            caiNetwork.Validating += controls_Validating;
             // 
             // mototrboZoneChanTab
             // 
@@ -2001,7 +2001,7 @@ namespace GALRITIX
             // 
             // gpsTab
             // 
-            gpsTab.Controls.Add(linkLabel1);
+            gpsTab.Controls.Add(gpsHelpLink);
             gpsTab.Controls.Add(GPSEnablePanel);
             gpsTab.Controls.Add(GPSEnabled);
             gpsTab.Location = new System.Drawing.Point(4, 25);
@@ -2013,18 +2013,18 @@ namespace GALRITIX
             gpsTab.Text = "MOTOTRBO GPS";
             gpsTab.UseVisualStyleBackColor = true;
             // 
-            // linkLabel1
+            // gpsHelpLink
             // 
-            linkLabel1.Anchor = AnchorStyles.Top | AnchorStyles.Right;
-            linkLabel1.AutoSize = true;
-            linkLabel1.Location = new System.Drawing.Point(-5701, 15);
-            linkLabel1.Margin = new Padding(4, 0, 4, 0);
-            linkLabel1.Name = "linkLabel1";
-            linkLabel1.Size = new System.Drawing.Size(157, 16);
-            linkLabel1.TabIndex = 3;
-            linkLabel1.TabStop = true;
-            linkLabel1.Text = "What is Location Server?";
-            linkLabel1.LinkClicked += linkLabel1_LinkClicked;
+            gpsHelpLink.Anchor = AnchorStyles.Top | AnchorStyles.Right;
+            gpsHelpLink.AutoSize = true;
+            gpsHelpLink.Location = new System.Drawing.Point(-5701, 15);
+            gpsHelpLink.Margin = new Padding(4, 0, 4, 0);
+            gpsHelpLink.Name = "gpsHelpLink";
+            gpsHelpLink.Size = new System.Drawing.Size(157, 16);
+            gpsHelpLink.TabIndex = 3;
+            gpsHelpLink.TabStop = true;
+            gpsHelpLink.Text = "What is Location Server?";
+            gpsHelpLink.LinkClicked += linkLabel1_LinkClicked;
             // 
             // GPSEnablePanel
             // 
@@ -2871,7 +2871,7 @@ namespace GALRITIX
             // 
             // rtpGroup
             // 
-            rtpGroup.Controls.Add(label51);
+            rtpGroup.Controls.Add(frameSizeLabel);
             rtpGroup.Controls.Add(rtpCboFrameSize);
             rtpGroup.Controls.Add(rtpFormat);
             rtpGroup.Controls.Add(label31);
@@ -2889,16 +2889,16 @@ namespace GALRITIX
             rtpGroup.TabStop = false;
             rtpGroup.Text = "RTP Settings For Client";
             // 
-            // label51
+            // frameSizeLabel
             // 
-            label51.AutoSize = true;
-            label51.FlatStyle = FlatStyle.Flat;
-            label51.Location = new System.Drawing.Point(185, 194);
-            label51.Margin = new Padding(4, 0, 4, 0);
-            label51.Name = "label51";
-            label51.Size = new System.Drawing.Size(135, 16);
-            label51.TabIndex = 6;
-            label51.Text = "CODEC Frame Size:";
+            frameSizeLabel.AutoSize = true;
+            frameSizeLabel.FlatStyle = FlatStyle.Flat;
+            frameSizeLabel.Location = new System.Drawing.Point(185, 194);
+            frameSizeLabel.Margin = new Padding(4, 0, 4, 0);
+            frameSizeLabel.Name = "frameSizeLabel";
+            frameSizeLabel.Size = new System.Drawing.Size(135, 16);
+            frameSizeLabel.TabIndex = 6;
+            frameSizeLabel.Text = "CODEC Frame Size:";
             // 
             // rtpCboFrameSize
             // 
@@ -3167,15 +3167,15 @@ namespace GALRITIX
             openLogAudioAndArchiveFoldersToolStripMenuItem.Text = "Open Log/Audio/Archive Folders";
             openLogAudioAndArchiveFoldersToolStripMenuItem.Click += openLogAudioAndArchiveFoldersToolStripMenuItem_Click;
             // 
-            // label16
+            // descriptionLabel
             // 
-            label16.Dock = DockStyle.Fill;
-            label16.Location = new System.Drawing.Point(0, 0);
-            label16.Margin = new Padding(4, 0, 4, 0);
-            label16.Name = "label16";
-            label16.Padding = new Padding(13, 12, 13, 12);
-            label16.Size = new System.Drawing.Size(1417, 43);
-            label16.TabIndex = 1;
+            descriptionLabel.Dock = DockStyle.Fill;
+            descriptionLabel.Location = new System.Drawing.Point(0, 0);
+            descriptionLabel.Margin = new Padding(4, 0, 4, 0);
+            descriptionLabel.Name = "descriptionLabel";
+            descriptionLabel.Padding = new Padding(13, 12, 13, 12);
+            descriptionLabel.Size = new System.Drawing.Size(1417, 43);
+            descriptionLabel.TabIndex = 1;
             // 
             // errorProvider1
             // 
@@ -3243,10 +3243,10 @@ namespace GALRITIX
             grpLegacyDevices.PerformLayout();
             ((System.ComponentModel.ISupportInitialize)transmitTimeout).EndInit();
             ((System.ComponentModel.ISupportInitialize)ARSRefreshRate).EndInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown1).EndInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown3).EndInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown4).EndInit();
-            ((System.ComponentModel.ISupportInitialize)numericUpDown2).EndInit();
+            ((System.ComponentModel.ISupportInitialize)caiGroupNetwork).EndInit();
+            ((System.ComponentModel.ISupportInitialize)tmsPort).EndInit();
+            ((System.ComponentModel.ISupportInitialize)arsPort).EndInit();
+            ((System.ComponentModel.ISupportInitialize)caiNetwork).EndInit();
             mototrboZoneChanTab.ResumeLayout(false);
             mototrboZoneChanTab.PerformLayout();
             gpsTab.ResumeLayout(false);
@@ -3312,10 +3312,10 @@ namespace GALRITIX
         private TabPage generalTab;
         private TabPage mototrboRadioTab;
         private TabPage networkTab;
-        private NumericUpDown numericUpDown1;
-        private NumericUpDown numericUpDown3;
-        private NumericUpDown numericUpDown4;
-        private NumericUpDown numericUpDown2;
+        private NumericUpDown caiGroupNetwork;
+        private NumericUpDown tmsPort;
+        private NumericUpDown arsPort;
+        private NumericUpDown caiNetwork;
         private CheckBox dhcpCheckBox;
         private Label label2;
         private Label label5;
@@ -3326,7 +3326,7 @@ namespace GALRITIX
         private Label label8;
         private Label label6;
         private Label label18;
-        private TextBox textBox1;
+        private TextBox nameTxt;
         private Label label14;
         private ToolStripMenuItem fileToolStripMenuItem1;
         private ToolStripMenuItem saveToolStripMenuItem;
@@ -3350,7 +3350,7 @@ namespace GALRITIX
         private Panel panel1;
         private TabControl tabControl;
         private TabPage nexedgeZoneChan;
-        private LinkLabel linkLabel1;
+        private LinkLabel gpsHelpLink;
         private Panel GPSEnablePanel;
         private TabPage multiSpeakTab;
         private MultiSpeakCtrl multiSpeakCtrl;
@@ -3457,8 +3457,8 @@ namespace GALRITIX
         private TabPage analog4WireTab;
         private TabPage osUpdatesTab;
         private TextBox ntpTextBox;
-        private RadioButton radioButton2;
-        private RadioButton radioButton1;
+        private RadioButton setClockRadioButton;
+        private RadioButton ntpRadioButton;
         private Panel panel2;
         private DateTimePicker timePicker;
         private DateTimePicker datePicker;
@@ -3486,7 +3486,7 @@ namespace GALRITIX
         private Button refreshLicenseStatus;
         private CheckBox mobileEnhancedUIGroupChannelSteeringOnly;
         private CheckBox mobileShowPttButton;
-        private Label label16;
+        private Label descriptionLabel;
         private Label versLabel;
         private Label label47;
         private Label operatingSystemLbl;
@@ -3533,7 +3533,7 @@ namespace GALRITIX
         private GroupBox grpLegacyDevices;
         private NexedgeZoneCtrl nexedgeZoneChanCtrl1;
         private Label corTimeoutLabel;
-        private Label label51;
+        private Label frameSizeLabel;
         private ComboBox rtpCboFrameSize;
         private Label label1;
         private ErrorProviderEx errorProvider1;

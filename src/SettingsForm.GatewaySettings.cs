@@ -323,7 +323,7 @@ namespace GALRITIX
                 importLicenseLbl.Visible = false;
                 versLabel.Text = resp.SoftwareVersion;
                 operatingSystemLbl.Text = resp.OsProductName;
-                textBox1.Text = resp.Name;
+                nameTxt.Text = resp.Name;
 
                 dispatchPasswordTxt.Text = resp.UserPassword;
 
@@ -348,22 +348,22 @@ namespace GALRITIX
                 catch { }
                 try
                 {
-                    numericUpDown2.Value = resp.CAINetwork;
+                    caiNetwork.Value = resp.CAINetwork;
                 }
                 catch { }
                 try
                 {
-                    numericUpDown1.Value = resp.CAIGroupNetwork;
+                    caiGroupNetwork.Value = resp.CAIGroupNetwork;
                 }
                 catch { }
                 try
                 {
-                    numericUpDown4.Value = resp.ARSPort;
+                    arsPort.Value = resp.ARSPort;
                 }
                 catch { }
                 try
                 {
-                    numericUpDown3.Value = resp.TMSPort;
+                    tmsPort.Value = resp.TMSPort;
                 }
                 catch { }
                 try
@@ -380,11 +380,11 @@ namespace GALRITIX
                 // save, manual mode sends an empty NTP server together with the picked time.
                 if (string.IsNullOrEmpty(resp.NTPServer) == false)
                 {
-                    this.radioButton1.Checked = true;
+                    this.ntpRadioButton.Checked = true;
                 }
                 else
                 {
-                    this.radioButton2.Checked = true;
+                    this.setClockRadioButton.Checked = true;
                 }
 
                 if (resp.error == GALRITIX_ERROR.GALRITIX_ERROR_RADIO_BUSY)
@@ -642,7 +642,7 @@ namespace GALRITIX
                     }
                     else
                     {
-                        label51.Visible = false;
+                        frameSizeLabel.Visible = false;
                         rtpCboFrameSize.Visible = false;
                     }
                     # endregion
@@ -682,14 +682,14 @@ namespace GALRITIX
             iss.RadioType = radioType;
             // Fields the form does not edit are sent with fixed values: no 4-wire mode, a 60 s
             // 4-wire TOT, passive GPS, empty poll and zone lists, and no static interfaces.
-            iss.Name = textBox1.Text;
+            iss.Name = nameTxt.Text;
             iss.AdminPassword = accountsCtrl.AdminPassword;
             iss.UserPassword = dispatchPasswordTxt.Text;
             iss.NetworkInfo = new NetworkInfo(dhcpCheckBox.Checked, ipaddressTxt.Text, subnetTxt.Text, gatewayTxt.Text, dnsServerTxt.Text);
-            iss.CAINetwork = Convert.ToByte(numericUpDown2.Value);
-            iss.CAIGroupNetwork = Convert.ToByte(numericUpDown1.Value);
-            iss.ARSPort = Convert.ToUInt16(numericUpDown4.Value);
-            iss.TMSPort = Convert.ToUInt16(numericUpDown3.Value);
+            iss.CAINetwork = Convert.ToByte(caiNetwork.Value);
+            iss.CAIGroupNetwork = Convert.ToByte(caiGroupNetwork.Value);
+            iss.ARSPort = Convert.ToUInt16(arsPort.Value);
+            iss.TMSPort = Convert.ToUInt16(tmsPort.Value);
             iss.Analog4WireMode = false;
             iss.Analog4WireTOT = 60;
             // This reverses the halving done on display: 15 becomes 30. The byte cast means a
@@ -697,7 +697,7 @@ namespace GALRITIX
             iss.ARSRefreshRate = (byte)(ARSRefreshRate.Value * 2);
             iss.ServerPort = (UInt16)serverPort.Value;
             {
-                if (radioButton1.Checked)
+                if (ntpRadioButton.Checked)
                 {
                     iss.NTPServer = ntpTextBox.Text;
                 }
@@ -710,8 +710,8 @@ namespace GALRITIX
             iss.CanConfigRadioAliases = true;
             iss.RadioAliases = radioAliasesCtrl.GetAllAliases().ToArray();
             iss.Zones = zoneChannelAliasesControl1.getZoneChannelAliasList();
-            iss.EnhancedUITitle = zoneChannelAliasesControl1.getEnhancedUIEnhancedUITitle();
-            iss.EnhancedUIScanGroups = zoneChannelAliasesControl1.getEnhancedUIEnhancedUIScanGroups();
+            iss.EnhancedUITitle = zoneChannelAliasesControl1.getEnhancedUITitle();
+            iss.EnhancedUIScanGroups = zoneChannelAliasesControl1.getEnhancedUIScanGroups();
             iss.EnhancedUIAttachmentId = zoneChannelAliasesControl1.getEnhancedUIAttachmentId();
             iss.GPSMode = GPS_MODE.GPS_MODE_PASSIVE;
             iss.GPSPollList = new uint[] { };

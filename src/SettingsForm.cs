@@ -75,7 +75,7 @@ namespace GALRITIX
                 AddControlDesc(tabPage, "");
             // Each description below is tied to one control instance and is shown when the mouse
             // moves over that control.
-            AddControlDesc(textBox1, "This is the five word description label of the gateway");
+            AddControlDesc(nameTxt, "This is the five word description label of the gateway");
             AddControlDesc(ntpTextBox, "This is the time protocol server to use when syncing the gateway time");
             AddControlDesc(zoneChannelAliasesControl1.ZonesChannelsTree, "Add channel and zone aliases here");
             AddControlDesc(zoneChannelAliasesControl1.VisibleCheckBox, "This setting lets you hide specific channels");
@@ -86,10 +86,10 @@ namespace GALRITIX
             AddControlDesc(dnsServerTxt, "This is the Domain Name Server (DNS) the gateway will use");
             // The stated minimums are only help text. Nothing in this constructor enforces them on
             // the NumericUpDown controls.
-            AddControlDesc(numericUpDown2, "The duration that Mars voice must be detected during the delay phase before the delay ends, minimum = 2");
-            AddControlDesc(numericUpDown1, "The delay after receiving a Mars long preamble before attempting to get confirmation, minimum = 2");
-            AddControlDesc(numericUpDown4, "The duration of no Mars voice detection during the hang phase before the hang ends, minimum = 2");
-            AddControlDesc(numericUpDown3, "The delay after we end transmitting a Mars call before starting for detection of a confirmation, minimum = 2");
+            AddControlDesc(caiNetwork, "The duration that Mars voice must be detected during the delay phase before the delay ends, minimum = 2");
+            AddControlDesc(caiGroupNetwork, "The delay after receiving a Mars long preamble before attempting to get confirmation, minimum = 2");
+            AddControlDesc(arsPort, "The duration of no Mars voice detection during the hang phase before the hang ends, minimum = 2");
+            AddControlDesc(tmsPort, "The delay after we end transmitting a Mars call before starting for detection of a confirmation, minimum = 2");
             AddControlDesc(GPSEnabled, "Enables or disables the GPS receiver inside the gateway. If enabled, it will parse GPS messages coming in on each attached radio's data port over RS-232, but the radios must be properly configured for this to have any value.");
             AddControlDesc(minPollRate, "Consider a registered subscriber unreachable if no position has been received in this number of minutes.");
             AddControlDesc(ARSRefreshRate, "Delay before repeating location requests for subscriber units. Specified in seconds.  Set to zero to disable sending location requests.");

@@ -67,7 +67,7 @@ public class GatewayTests {
     public void WriteSettingsStoresAChangedNameAndReadSettingsShowsIt() {
         using SettingsForm form = ReadForm();
         form.Show();
-        TextBox name = Ui.Get<TextBox>(form, "textBox1");
+        TextBox name = Ui.Get<TextBox>(form, "nameTxt");
         name.Select();
         name.Text = "Renamed gateway";
         Ui.AnswerDialogs(() => Ui.Get<ToolStripMenuItem>(form, "writeSettingsToolStripMenuItem1").PerformClick(), file.AdminPassword);
@@ -81,10 +81,10 @@ public class GatewayTests {
     [Fact]
     public void ValidationErrorsBlockTheWriteAndWarningsDoNot() {
         SettingsForm form = ReadForm();
-        Ui.Get<TextBox>(form, "textBox1").Text = " ";
+        Ui.Get<TextBox>(form, "nameTxt").Text = " ";
         Assert.DoesNotContain(typeof(LoginPasswordForm).FullName, Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
 
-        Ui.Get<TextBox>(form, "textBox1").Text = "Warned gateway";
+        Ui.Get<TextBox>(form, "nameTxt").Text = "Warned gateway";
         Ui.Get<NumericUpDown>(form, "minPollRate").Value = 90;
         Assert.Contains(typeof(LoginPasswordForm).FullName, Ui.AnswerDialogs(() => Ui.Call(form, "writeToGatewayToolStripMenuItem_Click", null, EventArgs.Empty), file.AdminPassword));
         Assert.Equal("Warned gateway", Protocol.GetSettings(GatewayFixture.Ip, Mac, file.AdminPassword, false).Name);

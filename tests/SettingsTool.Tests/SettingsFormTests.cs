@@ -37,7 +37,7 @@ public class SettingsFormTests {
     public void ReadingShowsTheTabsThatFeaturesAndRadioTypeCallFor() {
         SettingsForm form = Form(Mototrbo());
         Assert.Equal(new[] { "generalTab", "licenseKeyTab", "accountsTab", "networkTab", "radioAliasesTab", "talkMobileApp", "RTPTab", "multiSpeakTab", "patchPage", "mototrboRadioTab", "mototrboZoneChanTab", "gpsTab" }, Tabs(form));
-        Assert.Equal("North site", Ui.Get<TextBox>(form, "textBox1").Text);
+        Assert.Equal("North site", Ui.Get<TextBox>(form, "nameTxt").Text);
         Assert.Equal(Strings.MobileEnhancedUILicensed, Ui.Get<GroupBox>(form, "mobileEnhancedUIGroup").Text);
         Assert.Equal(15m, Ui.Get<NumericUpDown>(form, "ARSRefreshRate").Value);
 
