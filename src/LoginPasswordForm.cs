@@ -13,14 +13,14 @@ namespace GALRITIX
         public LoginPasswordForm()
         {
             this.InitializeComponent();
-            // Repeats the designer's AcceptButton assignment; Enter can also reach button1_Click
+            // Repeats the designer's AcceptButton assignment; Enter can also reach continueButton_Click
             // through the KeyPress handler.
-            AcceptButton = button1;
+            AcceptButton = continueButton;
         }
         private System.ComponentModel.IContainer components;
-        private System.Windows.Forms.TextBox textBox1;
-        private System.Windows.Forms.Button button1;
-        private System.Windows.Forms.Label label1;
+        private System.Windows.Forms.TextBox passwordBox;
+        private System.Windows.Forms.Button continueButton;
+        private System.Windows.Forms.Label passwordLabel;
 
         /// <summary>
         /// Returns the typed text as entered, empty if nothing was typed; no check is made here.
@@ -29,19 +29,19 @@ namespace GALRITIX
         {
             get
             {
-                return textBox1.Text;
+                return passwordBox.Text;
             }
         }
 
-        private void textBox1_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
+        private void passwordBox_KeyPress(object sender, System.Windows.Forms.KeyPressEventArgs e)
         {
             // Enter arrives as a carriage return; the handler is called directly with null
             // arguments, so it must not use sender or e.
             if (e.KeyChar == '\r')
-                button1_Click(null, null);
+                continueButton_Click(null, null);
         }
 
-        private void button1_Click(object sender, System.EventArgs e)
+        private void continueButton_Click(object sender, System.EventArgs e)
         {
             this.DialogResult = System.Windows.Forms.DialogResult.OK;
         }
@@ -70,50 +70,50 @@ namespace GALRITIX
         private void InitializeComponent()
         {
             System.ComponentModel.ComponentResourceManager resources = new System.ComponentModel.ComponentResourceManager(typeof(LoginPasswordForm));
-            this.textBox1 = new System.Windows.Forms.TextBox();
-            this.button1 = new System.Windows.Forms.Button();
-            this.label1 = new System.Windows.Forms.Label();
+            this.passwordBox = new System.Windows.Forms.TextBox();
+            this.continueButton = new System.Windows.Forms.Button();
+            this.passwordLabel = new System.Windows.Forms.Label();
             this.SuspendLayout();
             // 
-            // textBox1
+            // passwordBox
             // 
-            this.textBox1.Location = new System.Drawing.Point(116, 21);
-            this.textBox1.Name = "textBox1";
-            this.textBox1.PasswordChar = '*';
-            this.textBox1.Size = new System.Drawing.Size(111, 20);
-            this.textBox1.TabIndex = 0;
-            this.textBox1.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.textBox1_KeyPress);
+            this.passwordBox.Location = new System.Drawing.Point(116, 21);
+            this.passwordBox.Name = "passwordBox";
+            this.passwordBox.PasswordChar = '*';
+            this.passwordBox.Size = new System.Drawing.Size(111, 20);
+            this.passwordBox.TabIndex = 0;
+            this.passwordBox.KeyPress += new System.Windows.Forms.KeyPressEventHandler(this.passwordBox_KeyPress);
             // 
-            // button1
+            // continueButton
             // 
-            this.button1.Location = new System.Drawing.Point(55, 53);
-            this.button1.FlatStyle = System.Windows.Forms.FlatStyle.System;
-            this.button1.Name = "button1";
-            this.button1.Size = new System.Drawing.Size(137, 24);
-            this.button1.TabIndex = 1;
-            this.button1.Text = "Continue";
-            this.button1.UseVisualStyleBackColor = true;
-            this.button1.Click += new System.EventHandler(this.button1_Click);
+            this.continueButton.Location = new System.Drawing.Point(55, 53);
+            this.continueButton.FlatStyle = System.Windows.Forms.FlatStyle.System;
+            this.continueButton.Name = "continueButton";
+            this.continueButton.Size = new System.Drawing.Size(137, 24);
+            this.continueButton.TabIndex = 1;
+            this.continueButton.Text = "Continue";
+            this.continueButton.UseVisualStyleBackColor = true;
+            this.continueButton.Click += new System.EventHandler(this.continueButton_Click);
             // 
-            // label1
+            // passwordLabel
             // 
-            this.label1.AutoSize = true;
-            this.label1.Location = new System.Drawing.Point(12, 24);
-            this.label1.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
-            this.label1.Name = "label1";
-            this.label1.Size = new System.Drawing.Size(98, 13);
-            this.label1.TabIndex = 2;
-            this.label1.Text = "Enter Password:";
+            this.passwordLabel.AutoSize = true;
+            this.passwordLabel.Location = new System.Drawing.Point(12, 24);
+            this.passwordLabel.FlatStyle = System.Windows.Forms.FlatStyle.Flat;
+            this.passwordLabel.Name = "passwordLabel";
+            this.passwordLabel.Size = new System.Drawing.Size(98, 13);
+            this.passwordLabel.TabIndex = 2;
+            this.passwordLabel.Text = "Enter Password:";
             // 
             // LoginPasswordForm
             // 
-            this.AcceptButton = this.button1;
+            this.AcceptButton = this.continueButton;
             this.AutoScaleDimensions = new System.Drawing.SizeF(6F, 13F);
             this.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font;
             this.ClientSize = new System.Drawing.Size(238, 89);
-            this.Controls.Add(this.label1);
-            this.Controls.Add(this.button1);
-            this.Controls.Add(this.textBox1);
+            this.Controls.Add(this.passwordLabel);
+            this.Controls.Add(this.continueButton);
+            this.Controls.Add(this.passwordBox);
             this.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle;
             this.Icon = ((System.Drawing.Icon)(resources.GetObject("$this.Icon")));
             this.MaximizeBox = false;

@@ -83,8 +83,8 @@ public static class Ui {
             foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f.Modal).ToList()) {
                 if (f is GALRITIX.LoginPasswordForm) {
                     closed.Add(f.GetType().FullName);
-                    Get<TextBox>(f, "textBox1").Text = password;
-                    Get<Button>(f, "button1").PerformClick();
+                    Get<TextBox>(f, "passwordBox").Text = password;
+                    Get<Button>(f, "continueButton").PerformClick();
                 } else if (fileName != null && f.GetType().FullName.EndsWith("CommonDialog+DialogForm")) {
                     All(f).OfType<ComboBox>().First(c => c.GetType() == typeof(ComboBox) && c.DropDownStyle == ComboBoxStyle.DropDown).Text = fileName;
                     All(f).OfType<Button>().First(b => b.Text == "Open" || b.Text == "Save").PerformClick();
