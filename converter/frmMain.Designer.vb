@@ -52,7 +52,7 @@ Partial Class frmMain
         Me.Label13 = New System.Windows.Forms.Label()
         Me.txtSrcImages = New System.Windows.Forms.TextBox()
         Me.btnSrcImages = New System.Windows.Forms.Button()
-        Me.Label12 = New System.Windows.Forms.Label()
+        Me.lblImageFormat = New System.Windows.Forms.Label()
         Me.cboImageFormat = New System.Windows.Forms.ComboBox()
         Me.chkSplit = New System.Windows.Forms.CheckBox()
         Me.chkImages = New System.Windows.Forms.CheckBox()
@@ -318,12 +318,12 @@ Partial Class frmMain
         Me.btnSrcImages.Text = "..."
         Me.btnSrcImages.UseVisualStyleBackColor = True
         '
-        'Label12
+        'lblImageFormat
         '
-        Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(12, 363)
-        Me.Label12.Name = "Label12"
-        Me.Label12.Text = "Image format"
+        Me.lblImageFormat.AutoSize = True
+        Me.lblImageFormat.Location = New System.Drawing.Point(12, 363)
+        Me.lblImageFormat.Name = "lblImageFormat"
+        Me.lblImageFormat.Text = "Image format"
         '
         'cboImageFormat
         '
@@ -427,7 +427,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.Label13)
         Me.Controls.Add(Me.txtSrcImages)
         Me.Controls.Add(Me.btnSrcImages)
-        Me.Controls.Add(Me.Label12)
+        Me.Controls.Add(Me.lblImageFormat)
         Me.Controls.Add(Me.cboImageFormat)
         Me.Controls.Add(Me.chkSplit)
         Me.Controls.Add(Me.chkImages)

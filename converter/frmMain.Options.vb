@@ -253,7 +253,7 @@ Partial Public Class frmMain
             txtSrcImages.Text = My.Settings.ImagePath
             btnSrcImages.Enabled = True
             cboImageFormat.Enabled = True
-            Label12.Enabled = True
+            lblImageFormat.Enabled = True
             chkImages.Enabled = True
         Else
             ' Leaving image mode clears the path and all copy/move choices. A later SaveSettings
@@ -267,7 +267,7 @@ Partial Public Class frmMain
             txtSrcImages.Text = ""
             btnSrcImages.Enabled = False
             cboImageFormat.Enabled = False
-            Label12.Enabled = False
+            lblImageFormat.Enabled = False
             chkImages.Enabled = False
         End If
 

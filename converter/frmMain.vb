@@ -22,7 +22,7 @@ Partial Public Class frmMain
     Friend WithEvents txtLog As System.Windows.Forms.TextBox
     Friend WithEvents lblVersion As System.Windows.Forms.Label
     Friend WithEvents cboImageFormat As System.Windows.Forms.ComboBox
-    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblImageFormat As System.Windows.Forms.Label
     Friend WithEvents cboMode As System.Windows.Forms.ComboBox
 
 #Region "Global Variables"
@@ -156,7 +156,7 @@ Partial Public Class frmMain
         txtSrcData.Enabled = radData.Checked
         btnSrcBrowse.Enabled = radData.Checked
         cboImageFormat.Enabled = radImages.Checked
-        Label12.Enabled = radImages.Checked
+        lblImageFormat.Enabled = radImages.Checked
 
         ' The lookups need a target database, so they are skipped until a name has been entered.
         If txtDestDatabase.Text <> "" Then
