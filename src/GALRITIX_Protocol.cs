@@ -104,7 +104,7 @@ namespace GALRITIX
             GALRITIXProbe svrProbe = new GALRITIXProbe();
             svrProbe.CTIProtocolId = 0x0;
             svrProbe.CTIProtocolVersion = 0x0;
-            SendUdpBroadcast(svrProbe);
+            SendUdp(svrProbe);
 
             Thread.Sleep(1000);
 
@@ -214,7 +214,7 @@ namespace GALRITIX
                 udpResponseEvent.Reset();
 
                 // send the UDP datagram
-                if (SendUdpBroadcast(message, ip))
+                if (SendUdp(message, ip))
                 {
                     // wait for a signal
                     udpResponseEvent.WaitOne(waitTimeout);
@@ -235,7 +235,7 @@ namespace GALRITIX
             f.SetValue(obj, o);
         }
 
-        private bool SendUdpBroadcast(object obj, string ip = null)
+        private bool SendUdp(object obj, string ip = null)
         {
             if (udpRecv != null)
             {
