@@ -81,11 +81,11 @@ public partial class ZoneChannelAliasesControl : UserControl {
         return Zones;
     }
 
-    public string getEnhancedUIEnhancedUITitle() {
+    public string getEnhancedUITitle() {
         return EnhancedUITitle;
     }
 
-    public EnhancedUIScanGroup[] getEnhancedUIEnhancedUIScanGroups() {
+    public EnhancedUIScanGroup[] getEnhancedUIScanGroups() {
         if (titleNode != null) {
             foreach (TreeNode node in titleNode.Nodes) {
                 TreeNodeEnhancedGroup groupNode = (TreeNodeEnhancedGroup)node;

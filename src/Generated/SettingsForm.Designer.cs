@@ -157,11 +157,11 @@ internal class SettingsForm {
         get => ResourceManager.GetString("Wrong_password_", resourceCulture);
     }
 
-    internal static string ____ {
-        get => ResourceManager.GetString("____", resourceCulture);
+    internal static string LogUrlFormat {
+        get => ResourceManager.GetString("LogUrlFormat", resourceCulture);
     }
 
-    internal static string logapi____audiofile_ {
-        get => ResourceManager.GetString("logapi____audiofile_", resourceCulture);
+    internal static string LogFolderPath {
+        get => ResourceManager.GetString("LogFolderPath", resourceCulture);
     }
 }
