@@ -9,18 +9,7 @@ namespace GALRITIX.Attachments
     /// </summary>
     public class AttachmentItem : IDisposable
     {
-        private AttachmentItemStatusChangedHandler AttachmentItemStatusChangedDG;
-        public event AttachmentItemStatusChangedHandler AttachmentItemStatusChanged
-        {
-            add
-            {
-                AttachmentItemStatusChangedDG += value;
-            }
-            remove
-            {
-                AttachmentItemStatusChangedDG -= value;
-            }
-        }
+        public event AttachmentItemStatusChangedHandler AttachmentItemStatusChanged;
 
         public AttachmentID attachment_id;
         public Stream attachmentStream;
@@ -83,8 +72,8 @@ namespace GALRITIX.Attachments
         /// </summary>
         public void OnStatusChanged()
         {
-            if (AttachmentItemStatusChangedDG != null)
-                AttachmentItemStatusChangedDG(this);
+            if (AttachmentItemStatusChanged != null)
+                AttachmentItemStatusChanged(this);
         }
 
         public void Dispose()

@@ -7,20 +7,7 @@ namespace GALRITIX.Nexedge
 {
     public partial class NexedgeChanCtrl : UserControl
     {
-        MethodInvoker dg;
-
-        public event MethodInvoker OnChange
-        {
-            add
-            {
-                dg += value;
-            }
-
-            remove
-            {
-                dg -= value;
-            }
-        }
+        public event MethodInvoker OnChange;
 
         public NexedgeChanCtrl()
         {
@@ -44,8 +31,8 @@ namespace GALRITIX.Nexedge
             // values.
             row.OnCellChange(c);
 
-            if (dg != null)
-                dg();
+            if (OnChange != null)
+                OnChange();
         }
 
         public void SetChannels(IEnumerable<TurboVUi.GenericChannel> channels)
