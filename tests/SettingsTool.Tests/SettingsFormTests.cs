@@ -14,7 +14,7 @@ public class SettingsFormTests {
     private static GALRITIXGetSettingsResponse Mototrbo() => new GALRITIXGetSettingsResponse {
         RadioType = RadioConnectionType.RCT_MOTOTRBO_CAPACITY_PLUS, Name = "North site", SoftwareVersion = "8.3.15",
         NetworkInfo = new NetworkInfo { IpAddress = "10.1.2.3", Subnet = "255.255.255.0", Gateway = "10.1.2.1", DNSServer = "10.1.2.1", MACAddress = "02:00:00:00:00:09" },
-        NTPServer = "ntp.example", ARSRefreshRate = 30, GPSMinPollRate = 60, ServerPort = 48020,
+        NTPServer = "ntp.example", ARSRefreshRate = 30, GPSMinPollRate = 60, ServerPort = TurboVUiEndPoint.DefaultPort,
         Accounts = new[] { new GALRITIXUserAccount("op1", "pw1") }, CanConfigRadioAliases = true,
         RadioAliases = new[] { new GALRITIXRadioAlias(101, "Truck 1") },
         EnhancedUIAvailable = true, EnhancedUILicensed = true, EnhancedUITitle = "Ops",
