@@ -56,16 +56,12 @@ namespace GALRITIX
             probeResponses = new List<GALRITIXProbeResponse>();
             udpResponseEvent = new ManualResetEvent(false);
 
-            lastIp = "";
-            lastMac = "";
-            lastPass = "";
-
             tcpClient = new SocketClient();
             if ( createBroadcastListener)
             {
                 try
                 {
-					udpRecv = new AllAdapterBroadcastSocket(GALRITIX_Global.GALRITIXPortRx);
+                    udpRecv = new AllAdapterBroadcastSocket(GALRITIX_Global.GALRITIXPortRx);
                     udpRecv.OnReceiveData += udpRecv_OnReceiveData;
                 } 
                 catch (Exception ex)

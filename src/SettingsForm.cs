@@ -53,12 +53,6 @@ namespace GALRITIX
 
     public SettingsForm()
     {
-      targetIp = "";
-      targetMac = "";
-      majVers = -1;
-      minVers = -1;
-      buildVers = -1;
-      descriptionHash = new Dictionary<Control, string>();
       exportedLicenseKey = "";
       importedLicenseKey = "";
       // The designer controls must exist before the help text, handlers and combo items below are
@@ -70,34 +64,34 @@ namespace GALRITIX
       }
       catch { }
       tabControl.TabPages.Clear();
-            AddControlDesc(panel1, "");
-            foreach (TabPage tabPage in tabControl.TabPages)
-                AddControlDesc(tabPage, "");
-            // Each description below is tied to one control instance and is shown when the mouse
-            // moves over that control.
-            AddControlDesc(nameTxt, "This is the five word description label of the gateway");
-            AddControlDesc(ntpTextBox, "This is the time protocol server to use when syncing the gateway time");
-            AddControlDesc(zoneChannelAliasesControl1.ZonesChannelsTree, "Add channel and zone aliases here");
-            AddControlDesc(zoneChannelAliasesControl1.VisibleCheckBox, "This setting lets you hide specific channels");
-            AddControlDesc(ipaddressTxt, "This is the IP address of the gateway");
-            AddControlDesc(subnetTxt, "This is the subnet mask of your network");
-            AddControlDesc(gatewayTxt, "This is the gateway address of your network");
-            AddControlDesc(dhcpCheckBox, "Click on this checkbox to enable or disable DHCP on the gateway. If this is disabled then IP information must be provided above.");
-            AddControlDesc(dnsServerTxt, "This is the Domain Name Server (DNS) the gateway will use");
-            // The stated minimums are only help text. Nothing in this constructor enforces them on
-            // the NumericUpDown controls.
-            AddControlDesc(caiNetwork, "The duration that Mars voice must be detected during the delay phase before the delay ends, minimum = 2");
-            AddControlDesc(caiGroupNetwork, "The delay after receiving a Mars long preamble before attempting to get confirmation, minimum = 2");
-            AddControlDesc(arsPort, "The duration of no Mars voice detection during the hang phase before the hang ends, minimum = 2");
-            AddControlDesc(tmsPort, "The delay after we end transmitting a Mars call before starting for detection of a confirmation, minimum = 2");
-            AddControlDesc(GPSEnabled, "Enables or disables the GPS receiver inside the gateway. If enabled, it will parse GPS messages coming in on each attached radio's data port over RS-232, but the radios must be properly configured for this to have any value.");
-            AddControlDesc(minPollRate, "Consider a registered subscriber unreachable if no position has been received in this number of minutes.");
-            AddControlDesc(ARSRefreshRate, "Delay before repeating location requests for subscriber units. Specified in seconds.  Set to zero to disable sending location requests.");
-            AddControlDesc(rtpCboFrameSize, "This controls the size of audio frames used for RTP call transport. The default frame size is 40 milliseconds.");
-            // Items appear in the combo box in the order they are added here, so their indexes
-            // follow this order.
-            rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.PCMU, "PCMU (u-law 8khz)"));
-            rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.G722, "G722 (IMA ADPCM 16khz)  audio only"));
+      AddControlDesc(panel1, "");
+      foreach (TabPage tabPage in tabControl.TabPages)
+        AddControlDesc(tabPage, "");
+      // Each description below is tied to one control instance and is shown when the mouse
+      // moves over that control.
+      AddControlDesc(nameTxt, "This is the five word description label of the gateway");
+      AddControlDesc(ntpTextBox, "This is the time protocol server to use when syncing the gateway time");
+      AddControlDesc(zoneChannelAliasesControl1.ZonesChannelsTree, "Add channel and zone aliases here");
+      AddControlDesc(zoneChannelAliasesControl1.VisibleCheckBox, "This setting lets you hide specific channels");
+      AddControlDesc(ipaddressTxt, "This is the IP address of the gateway");
+      AddControlDesc(subnetTxt, "This is the subnet mask of your network");
+      AddControlDesc(gatewayTxt, "This is the gateway address of your network");
+      AddControlDesc(dhcpCheckBox, "Click on this checkbox to enable or disable DHCP on the gateway. If this is disabled then IP information must be provided above.");
+      AddControlDesc(dnsServerTxt, "This is the Domain Name Server (DNS) the gateway will use");
+      // The stated minimums are only help text. Nothing in this constructor enforces them on
+      // the NumericUpDown controls.
+      AddControlDesc(caiNetwork, "The duration that Mars voice must be detected during the delay phase before the delay ends, minimum = 2");
+      AddControlDesc(caiGroupNetwork, "The delay after receiving a Mars long preamble before attempting to get confirmation, minimum = 2");
+      AddControlDesc(arsPort, "The duration of no Mars voice detection during the hang phase before the hang ends, minimum = 2");
+      AddControlDesc(tmsPort, "The delay after we end transmitting a Mars call before starting for detection of a confirmation, minimum = 2");
+      AddControlDesc(GPSEnabled, "Enables or disables the GPS receiver inside the gateway. If enabled, it will parse GPS messages coming in on each attached radio's data port over RS-232, but the radios must be properly configured for this to have any value.");
+      AddControlDesc(minPollRate, "Consider a registered subscriber unreachable if no position has been received in this number of minutes.");
+      AddControlDesc(ARSRefreshRate, "Delay before repeating location requests for subscriber units. Specified in seconds.  Set to zero to disable sending location requests.");
+      AddControlDesc(rtpCboFrameSize, "This controls the size of audio frames used for RTP call transport. The default frame size is 40 milliseconds.");
+      // Items appear in the combo box in the order they are added here, so their indexes
+      // follow this order.
+      rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.PCMU, "PCMU (u-law 8khz)"));
+      rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.G722, "G722 (IMA ADPCM 16khz)  audio only"));
       rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_rxtxms, "Dyn. for TX/RX 48ms"));
       rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_rxtx80ms, "Dyn. for TX/RX 80ms"));
       rtpFormat.Items.Add(new RTPFormat(RTPEncodingType.dynamic_tx80ms, "Dyn. for TX 80ms"));
@@ -105,7 +99,7 @@ namespace GALRITIX
       // Each frame size pairs a numeric value with its display text. The "20 ms (forced)" entry is
       // a separate item with its own value of 0, distinct from the plain 20 ms entry.
       rtpCboFrameSize.Items.Add(new RTPFrameSize(20, "20 ms"));
-            rtpCboFrameSize.Items.Add(new RTPFrameSize(40, "40 ms"));
+      rtpCboFrameSize.Items.Add(new RTPFrameSize(40, "40 ms"));
       rtpCboFrameSize.Items.Add(new RTPFrameSize(0, "20 ms (forced)"));
     }
 
