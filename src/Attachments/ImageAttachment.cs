@@ -4,9 +4,7 @@ using System.Drawing.Imaging;
 using System.IO;
 using System.Threading;
 using System.Threading.Tasks;
-using System.Xml.Serialization;
 using System.Windows.Forms;
-using System.Web.Script.Serialization;
 
 using GALRITIX.Properties;
 
