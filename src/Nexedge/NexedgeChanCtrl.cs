@@ -12,20 +12,20 @@ namespace GALRITIX.Nexedge
         public NexedgeChanCtrl()
         {
             InitializeComponent();
-            dataGridView1.AllowUserToDeleteRows = false;
-            dataGridView1.AllowUserToAddRows = false;
-            dataGridView1.AllowUserToResizeRows = false;
-            dataGridView1.RowHeadersWidth = 70;
-            dataGridView1.EditMode = DataGridViewEditMode.EditOnEnter;
-            dataGridView1.CellValueChanged += new DataGridViewCellEventHandler(dataGridView1_CellValueChanged);
+            channelGrid.AllowUserToDeleteRows = false;
+            channelGrid.AllowUserToAddRows = false;
+            channelGrid.AllowUserToResizeRows = false;
+            channelGrid.RowHeadersWidth = 70;
+            channelGrid.EditMode = DataGridViewEditMode.EditOnEnter;
+            channelGrid.CellValueChanged += new DataGridViewCellEventHandler(channelGrid_CellValueChanged);
             // An empty list still builds all sixteen placeholder rows, so the grid never starts
             // blank.
             this.SetChannels(new TurboVUi.GenericChannel[0]);
         }
 
-        void dataGridView1_CellValueChanged(object sender, DataGridViewCellEventArgs e)
+        void channelGrid_CellValueChanged(object sender, DataGridViewCellEventArgs e)
         {
-            var row = dataGridView1.Rows[e.RowIndex] as ChannelRow;
+            var row = channelGrid.Rows[e.RowIndex] as ChannelRow;
             var c = row.Cells[e.ColumnIndex];
             // The row updates its own state before listeners are told, so handlers read the new
             // values.
@@ -37,7 +37,7 @@ namespace GALRITIX.Nexedge
 
         public void SetChannels(IEnumerable<TurboVUi.GenericChannel> channels)
         {
-            this.dataGridView1.Rows.Clear();
+            this.channelGrid.Rows.Clear();
 
             // Only numbers 1 to 16 get rows, and any other channel is dropped. SingleOrDefault
             // throws if two channels share a number.
@@ -46,11 +46,11 @@ namespace GALRITIX.Nexedge
                 var chan = channels.Where(c => c.Number == i).SingleOrDefault();
                 if (chan != null)
                 {
-                    this.dataGridView1.Rows.Add(new ChannelRow(chan));
+                    this.channelGrid.Rows.Add(new ChannelRow(chan));
                 }
                 else
                 {
-                    this.dataGridView1.Rows.Add(new ChannelRow(i));
+                    this.channelGrid.Rows.Add(new ChannelRow(i));
                 }
             }
         }
@@ -58,7 +58,7 @@ namespace GALRITIX.Nexedge
         public TurboVUi.GenericChannel[] GetChannels()
         {
             // Rows with an empty name are left out, and the result is sorted by channel number.
-            return this.dataGridView1
+            return this.channelGrid
                         .Rows
                         .Cast<ChannelRow>()
                         .Where(r => !String.IsNullOrEmpty(r.Name))

@@ -114,7 +114,7 @@ public class SettingsFormTests {
     public void NexedgeChannelsFillSixteenNumberedRowsAndOnlyNamedOnesComeBack() {
         NexedgeChanCtrl ctrl = new NexedgeChanCtrl();
         ctrl.SetChannels(new[] { new GenericChannel(3, "Dispatch", Status_ChannelType.Type2, Status_SystemMode.Trunked, false, TxAniType.Beep) });
-        DataGridView grid = Ui.Get<DataGridView>(ctrl, "dataGridView1");
+        DataGridView grid = Ui.Get<DataGridView>(ctrl, "channelGrid");
         Assert.Equal(Enumerable.Range(1, 16), grid.Rows.Cast<ChannelRow>().Select(r => r.Id));
         GenericChannel chan = Assert.Single(ctrl.GetChannels());
         Assert.Equal((3, "Dispatch", Status_ChannelType.Type2, Status_SystemMode.Trunked, TxAniType.Beep), (chan.Number, chan.Name, chan.Type, chan.SystemMode, chan.AnalogTransmitAniMode));
