@@ -90,7 +90,7 @@ namespace GALRITIX
 
                 // The protocol keeps the last password it used. Clearing it straight after the
                 // call keeps the password from lingering in the singleton.
-                StaticGalritixProtocol .Instance .ResetLastPass (); // don't securely retain password
+                StaticGalritixProtocol.Instance.ResetLastPass(); // don't securely retain password
             }
         }
 
