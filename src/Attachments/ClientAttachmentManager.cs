@@ -29,7 +29,7 @@ namespace GALRITIX.Attachments
         /// Released by the request reply handler whether it succeeds or fails;
         /// SendAttachmentRequest waits on it for up to requestTimeoutMs (15 seconds).
         /// </summary>
-        AutoResetEvent requestReset = new AutoResetEvent(false);
+        AutoResetEvent requestReplied = new AutoResetEvent(false);
         int requestTimeoutMs = 15000;
 
         public event OnAttachmentStreamEndDel OnAttachmentStreamEnd;
@@ -230,11 +230,11 @@ namespace GALRITIX.Attachments
                     attachment.State = AttachmentState.Requesting;
                     // Cleared so that a reply which came after an earlier request timed out
                     // does not end this wait.
-                    requestReset.Reset();
+                    requestReplied.Reset();
                     client.SendObject(request);
                     attachment.OnStatusChanged();
 
-                    if(!requestReset.WaitOne(requestTimeoutMs))
+                    if(!requestReplied.WaitOne(requestTimeoutMs))
                     {
                         attachment.State = AttachmentState.Failed;
                         attachment.FailReason = "Attachment Request Timed-Out";
@@ -325,7 +325,7 @@ namespace GALRITIX.Attachments
                 attachment.OnStatusChanged();
                 // Set for a success or a failure so a waiting request never runs the full timeout
                 // for a reply that did arrive; a reply for another file name leaves it waiting.
-                requestReset.Set();
+                requestReplied.Set();
             }
         }
 
@@ -365,7 +365,7 @@ namespace GALRITIX.Attachments
             UnregisterEvents();
             Stop();
             client.Dispose();
-            requestReset.Dispose();
+            requestReplied.Dispose();
         }
 
         private void SendStream(bool isPermanent)
